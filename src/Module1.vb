@@ -41,9 +41,10 @@ Module Module1
     Public Declare Function GetDataFile Lib "xtifsbmt.dll" Alias "#2" (ByVal lpPrinterName As String, ByVal lpDataFileName As String) As Short
     Public Declare Sub SetupSockets Lib "xtifsbmt.dll" Alias "#3" ()
     Public Declare Sub ShutdownSockets Lib "xtifsbmt.dll" Alias "#4" ()
-    Public Declare Function SpoolJobandHeader Lib "xtifsbmt.dll" Alias "#5" (ByVal lpPrinterName As String, ByVal lpFileName As String, ByVal lpTempFile As String, ByVal lpUEL As String, ByVal printMethod As String) As Boolean
-    Public Declare Function SpoolJob Lib "xtifsbmt.dll" Alias "#6" (ByVal lpPrinterName As String, ByVal lpFileName As String, ByVal printMethod As String) As Boolean
+    Public Declare Function SpoolJobandHeader Lib "xtifsbmt.dll" Alias "#5" (<System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPWStr)> ByVal lpPrinterName As String, ByVal lpFileName As String, ByVal lpTempFile As String, ByVal lpUEL As String, ByVal printMethod As String) As Boolean
+    Public Declare Function SpoolJob Lib "xtifsbmt.dll" Alias "#6" (<System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPWStr)> ByVal lpPrinterName As String, ByVal lpFileName As String, ByVal printMethod As String) As Boolean
     Public Declare Function WNetConnectionDialog Lib "mpr.dll" (ByVal hwnd As Integer, ByVal dwType As Integer) As Integer
+    Public Const RESOURCETYPE_DISK As Integer = &H1
     Public Declare Function GetActiveWindow Lib "user32" () As Integer
     Public Declare Function GetTempFileName Lib "kernel32" Alias "GetTempFileNameA" (ByVal lpszPath As String, ByVal lpPrefixString As String, ByVal wUnique As Integer, ByVal lpTempFileName As String) As Integer
     Public Declare Function GetTempPath Lib "kernel32" Alias "GetTempPathA" (ByVal nBufferLength As Integer, ByVal lpBuffer As String) As Integer
@@ -52,6 +53,7 @@ Module Module1
     Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
     Public Declare Function GetPrivateProfileInt Lib "kernel32" Alias "GetPrivateProfileIntA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal nDefault As Integer, ByVal lpFileName As String) As Integer
     Public Declare Function WinHelp Lib "user32" Alias "WinHelpA" (ByVal hwnd As Integer, ByVal lpHelpFile As String, ByVal wCommand As Integer, ByVal dwData As Integer) As Integer
+    Public Const HELP_INDEX As Integer = &H3
     Public Declare Function GetProfileString Lib "kernel32" Alias "GetProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer) As Integer
     Public Const WM_USER As Short = &H400s
     ''' <summary>
@@ -70,6 +72,21 @@ Module Module1
     ''' </summary>
     Private TheData As NOTIFYICONDATA
     Public Declare Function Shell_NotifyIcon Lib "shell32.dll" Alias "Shell_NotifyIconA" (ByVal dwMessage As Long, ByVal lpData As NOTIFYICONDATA) As Long
+    ''' <summary>
+    ''' One IP printer, as dlgConfigPrinters stores it and frmSubmit lists it.
+    ''' </summary>
+    Public Structure ipPrinter
+		Dim printerAddress As String
+		Dim printerPort As String
+		Dim printerQueue As String
+		''' <summary>
+		''' The mode is kept as text, as stored in the registry, and is converted with CShort or
+		''' CDbl where it is compared.
+		''' </summary>
+		Dim printMode As String
+		Dim printerFamily As String
+		Dim printerFamilyIndex As Short
+	End Structure
     Public HotFolder As String
     Public OutFolder As String
     Public DirPath As String

@@ -2,18 +2,6 @@ Option Strict Off
 Option Explicit On
 Friend Class dlgConfigPrinters
 	Inherits System.Windows.Forms.Form
-	Private Structure ipPrinter
-		Dim printerAddress As String
-		Dim printerPort As String
-		Dim printerQueue As String
-		''' <summary>
-		''' The mode is kept as text, as stored in the registry, and is converted with CShort or
-		''' CDbl where it is compared.
-		''' </summary>
-		Dim printMode As String
-		Dim printerFamily As String
-		Dim printerFamilyIndex As Short
-	End Structure
 	' holds the received ip addresses
 	Private ipPrinters() As ipPrinter
 	' holds the printer object to display in the list

@@ -182,6 +182,11 @@ Friend Class frmPassWord
         End If
     End Sub
 	
+    ' Typed text is the text to keep; MouseUp puts it back after a mouse edit.
+    Private Sub txtPassword_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+        PassWordTxt = Me.txtPassword.Text
+    End Sub
+
     Private Sub txtPassword_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles txtPassword.MouseDown
         Dim Button As Short = eventArgs.Button \ &H100000
         Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000

@@ -102,11 +102,11 @@ Partial Friend Class frmSubmit
             DataFile = System.Drawing.Printing.PrinterSettings.InstalledPrinters(cbxPrinters.SelectedIndex)
 			
 			ModelFamily = GetDataFile(DataFile, sDataFile)
-			ModelName = GetDataNameFromPath(sDataFile)
+			ModelName = GetDataNameFromPath(VB.Left(sDataFile, ModelFamily))
             model = ModelName
         Else
 			' The selected index must line up with the order of ipPrinters.
-			ModelName = ipPrinters.Item(cbxPrinters.SelectedIndex).printerFamily
+			ModelName = ipPrinters(cbxPrinters.SelectedIndex).printerFamily
             model = ModelName
 		End If
 		
