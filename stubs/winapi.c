@@ -10,6 +10,7 @@
  */
 #define _GNU_SOURCE
 #include <ctype.h>
+#include <dlfcn.h>
 #include <errno.h>
 #include <fcntl.h>
 #include <langinfo.h>
@@ -44,26 +45,31 @@ static unsigned copy_out(const char *text, char *buf, unsigned size)
     return (unsigned)n;
 }
 
-/* The path of the .exe that mono runs (the first argument that names one), in backslash form. */
+/*
+ * The path of the program's .exe in backslash form: the folder is the one Mono loaded this
+ * library from, beside the .exe whose Declare binds it; the name is that of the .exe mono runs
+ * (the first argument that names one).
+ */
 unsigned GetModuleFileNameA(void *module, char *buf, unsigned size)
 {
-    char cmdline[8192], path[PATH_MAX], *arg, *end;
+    char cmdline[8192], path[PATH_MAX], *arg, *end, *name = "", *slash;
     ssize_t len = 0;
+    Dl_info self;
     int fd = open("/proc/self/cmdline", O_RDONLY);
     (void)module;
     if (fd >= 0) {
         len = read(fd, cmdline, sizeof cmdline - 1);
         close(fd);
     }
-    path[0] = 0;
-    for (arg = cmdline, end = cmdline + (len > 0 ? len : 0); arg < end; arg += strlen(arg) + 1) {
+    for (arg = cmdline, end = cmdline + (len > 0 ? len : 0); arg < end && !*name; arg += strlen(arg) + 1) {
         size_t n = strlen(arg);
-        if (n > 4 && strcasecmp(arg + n - 4, ".exe") == 0 && realpath(arg, path))
-            break;
-        path[0] = 0;
+        if (n > 4 && strcasecmp(arg + n - 4, ".exe") == 0)
+            name = (slash = strrchr(arg, '/')) ? slash + 1 : arg;
     }
-    if (!path[0] && !realpath("/proc/self/exe", path))
+    if (!*name || !dladdr((void *)GetModuleFileNameA, &self) || !realpath(self.dli_fname, path))
         return 0;
+    if ((slash = strrchr(path, '/')))
+        snprintf(slash + 1, sizeof path - (size_t)(slash + 1 - path), "%s", name);
     for (arg = path; *arg; arg++)
         if (*arg == '/')
             *arg = '\\';

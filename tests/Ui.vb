@@ -1,0 +1,165 @@
+Option Strict Off
+Option Explicit On
+Imports System.Collections.Generic
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's forms for the tests: all on one thread, as the program runs them, with the
+''' modal dialogs and message boxes answered by a timer, and the printer stand-in's folder read.
+''' </summary>
+Friend Module Ui
+    Private ReadOnly Work As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private UiThread As Thread
+
+    ' Runs Body on the forms' thread and returns when it is done, rethrowing what it threw.
+    Public Sub Run(ByVal Body As Action)
+        If UiThread Is Nothing Then
+            UiThread = New Thread(Sub()
+                                      For Each Item As Action In Work.GetConsumingEnumerable()
+                                          Item()
+                                      Next
+                                  End Sub)
+            UiThread.IsBackground = True
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.Start()
+        End If
+        Dim Failure As Exception = Nothing
+        Using Done As New ManualResetEventSlim()
+            Work.Add(Sub()
+                         ' What a form's event handler throws reaches the test too.
+                         Dim Handler As ThreadExceptionEventHandler = Sub(s, e) Failure = If(Failure, e.Exception)
+                         AddHandler Application.ThreadException, Handler
+                         Try
+                             Body()
+                         Catch e As Exception
+                             Failure = e
+                         Finally
+                             RemoveHandler Application.ThreadException, Handler
+                             Done.Set()
+                         End Try
+                     End Sub)
+            Done.Wait()
+        End Using
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+    End Sub
+
+    ' A fresh main window, started as Main starts it, with the settings given saved beforehand.
+    Public Function StartForm(ByVal ParamArray Settings() As String) As frmSubmit
+        For i As Integer = 0 To Settings.Length - 1 Step 2
+            SaveSetting("Centreware Tiff Submission Tool", "Startup Values", Settings(i), Settings(i + 1))
+        Next
+        Dim Form As frmSubmit = frmSubmit.DefInstance
+        Form.Show()
+        ' Mono raises Load from the window's first messages.
+        For i As Integer = 1 To 100
+            If Form.myManager IsNot Nothing Then Exit For
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Next
+        Return Form
+    End Function
+
+    ' Selects the spooler printer (or IP printer) whose list text is Name.
+    Public Sub SelectPrinter(ByVal Form As frmSubmit, ByVal Name As String)
+        Dim Index As Integer = Form.cbxPrinters.Items.IndexOf(Name)
+        Assert.True(Index >= 0, Name & " is not in the printer list: " & String.Join(", ", Form.cbxPrinters.Items.Cast(Of Object)))
+        Form.cbxPrinters.SelectedIndex = Index
+    End Sub
+
+    ''' <summary>
+    ''' Runs Body while a timer answers each dialog that opens: Answer gets the dialog and
+    ''' closes it or clicks in it. Returns each dialog's title and text (a message box's message).
+    ''' </summary>
+    Public Function Answering(ByVal Body As Action, Optional ByVal Answer As Action(Of Form) = Nothing) As List(Of String)
+        Dim Seen As New List(Of String)
+        Dim Handled As New HashSet(Of Form)
+        Dim Timer As New System.Windows.Forms.Timer()
+        Timer.Interval = 100
+        AddHandler Timer.Tick, Sub()
+                                   For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If Not Dialog.Modal OrElse Handled.Contains(Dialog) Then Continue For
+                                       Handled.Add(Dialog)
+                                       Seen.Add(Dialog.Text & ": " & MessageText(Dialog))
+                                       If Answer Is Nothing OrElse Dialog.GetType().Name = "MessageBoxForm" Then
+                                           Dialog.Close()
+                                       Else
+                                           Answer(Dialog)
+                                       End If
+                                   Next
+                               End Sub
+        Timer.Start()
+        Try
+            Body()
+        Finally
+            Timer.Dispose()
+        End Try
+        Return Seen
+    End Function
+
+    Private Function MessageText(ByVal Dialog As Form) As String
+        Dim Field = Dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(Field Is Nothing, "", CStr(Field.GetValue(Dialog)))
+    End Function
+
+    ' The folder the printer stand-in writes its jobs to (the test command sets it).
+    Public ReadOnly Property JobFolder() As String
+        Get
+            Return Environment.GetEnvironmentVariable("XTS_JOBS")
+        End Get
+    End Property
+
+    ' The jobs that reach the printer stand-in while Body runs, waiting up to 30 s for Count.
+    Public Function JobsFrom(ByVal Body As Action, ByVal Count As Integer) As List(Of String)
+        Dim Before As New HashSet(Of String)(Directory.GetFiles(JobFolder, "*.prn"))
+        Body()
+        Dim Jobs As New List(Of String)
+        Dim Deadline As Date = Now.AddSeconds(If(Count = 0, 3, 30))
+        Do
+            Jobs = Directory.GetFiles(JobFolder, "*.prn").Where(Function(f) Not Before.Contains(f)).OrderBy(Function(f) File.GetCreationTimeUtc(f)).ToList()
+            If Jobs.Count > Count OrElse (Count > 0 AndAlso Jobs.Count = Count) OrElse Now > Deadline Then Exit Do
+            Thread.Sleep(200)
+        Loop
+        Assert.Equal(Count, Jobs.Count)
+        Return Jobs
+    End Function
+
+    ' A folder of its own for each test.
+    Public Function NewFolder() As String
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "xts-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Return Folder
+    End Function
+
+    ' The program's backslash form of a path.
+    Public Function VbPath(ByVal NativePath As String) As String
+        Return NativePath.Replace("/"c, "\"c)
+    End Function
+
+    ' A one-strip TIFF in Intel (II) or Motorola (MM) byte order, with the compression given.
+    Public Sub WriteTiff(ByVal FileName As String, ByVal Intel As Boolean, ByVal Compression As Integer)
+        Dim Data As New List(Of Byte)
+        Dim Put As Action(Of Long, Integer) = Sub(Value As Long, Size As Integer)
+                                                  For i As Integer = 0 To Size - 1
+                                                      Dim Shift As Integer = If(Intel, 8 * i, 8 * (Size - 1 - i))
+                                                      Data.Add(CByte((Value >> Shift) And &HFF))
+                                                  Next
+                                              End Sub
+        Data.AddRange(System.Text.Encoding.ASCII.GetBytes(If(Intel, "II", "MM")))
+        Put(42, 2)
+        Put(8, 4)
+        Dim Tags(,) As Integer = {{256, 1}, {257, 1}, {259, Compression}, {273, 8 + 2 + 4 * 12 + 4}}
+        Put(4, 2)
+        For t As Integer = 0 To 3
+            Put(Tags(t, 0), 2)
+            Put(3, 2)
+            Put(1, 4)
+            Put(Tags(t, 1), 2)
+            Put(0, 2)
+        Next
+        Put(0, 4)
+        Data.Add(0)
+        File.WriteAllBytes(FileName, Data.ToArray())
+    End Sub
+End Module
