@@ -2,6 +2,7 @@ Option Strict Off
 Option Explicit On
 Imports System.Collections.Generic
 Imports System.Threading
+Imports System.Drawing.Printing
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -31,11 +32,26 @@ Friend Module Ui
                          ' What a form's event handler throws reaches the test too.
                          Dim Handler As ThreadExceptionEventHandler = Sub(s, e) Failure = If(Failure, e.Exception)
                          AddHandler Application.ThreadException, Handler
+                         ' A dialog that no test answers would wait forever: it fails the test.
+                         Dim Waiting As New HashSet(Of Form)
+                         Dim Watchdog As New System.Windows.Forms.Timer()
+                         Watchdog.Interval = 3000
+                         AddHandler Watchdog.Tick, Sub()
+                                                       For Each Dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
+                                                           If Waiting.Contains(Dialog) Then
+                                                               Failure = If(Failure, New Exception("Unanswered dialog: " & Dialog.Text & " " & MessageText(Dialog)))
+                                                               Dialog.Close()
+                                                           End If
+                                                           Waiting.Add(Dialog)
+                                                       Next
+                                                   End Sub
+                         Watchdog.Start()
                          Try
                              Body()
                          Catch e As Exception
                              Failure = e
                          Finally
+                             Watchdog.Dispose()
                              RemoveHandler Application.ThreadException, Handler
                              Done.Set()
                          End Try
@@ -47,6 +63,9 @@ Friend Module Ui
 
     ' A fresh main window, started as Main starts it, with the settings given saved beforehand.
     Public Function StartForm(ByVal ParamArray Settings() As String) As frmSubmit
+        ' Unless a test says otherwise, the first IP printer and the spooler's NS900.
+        SaveSetting("Centreware Tiff Submission Tool", "Startup Values", "IPPrinter", "0")
+        SaveSetting("Centreware Tiff Submission Tool", "Startup Values", "Printer", CStr(PrinterSettings.InstalledPrinters.Cast(Of String).ToList().IndexOf("NS900")))
         For i As Integer = 0 To Settings.Length - 1 Step 2
             SaveSetting("Centreware Tiff Submission Tool", "Startup Values", Settings(i), Settings(i + 1))
         Next
@@ -60,6 +79,17 @@ Friend Module Ui
         Next
         Return Form
     End Function
+
+    ' Stores IP printers (address, port, queue, mode, family, family index) as dlgConfigPrinters does.
+    Public Sub StoreIPPrinters(ByVal ParamArray Printers()() As String)
+        Dim Keys() As String = {"PrinterAddress", "PrinterPort", "PrinterQueue", "PrintMode", "PrinterFamily", "PrinterFamilyIndex"}
+        SaveSetting("Solvivo Tiff Submission Tool", "Startup Values", "PrinterAddressArrayCnt", CStr(Printers.Length))
+        For n As Integer = 0 To Printers.Length - 1
+            For k As Integer = 0 To 5
+                SaveSetting("Solvivo Tiff Submission Tool", "IP Printers", Keys(k) & Str(n), Printers(n)(k))
+            Next
+        Next
+    End Sub
 
     ' Selects the spooler printer (or IP printer) whose list text is Name.
     Public Sub SelectPrinter(ByVal Form As frmSubmit, ByVal Name As String)
