@@ -269,7 +269,7 @@ Partial Friend Class frmSubmit
 		Else
 			With ipPrinters(cbxPrinters.SelectedIndex)
 				PrinterStr = .printerAddress & Chr(0) & .printerPort & Chr(0) & .printerQueue
-				If CDbl(.printMode) = 0 Then
+				If CDbl(.printMode) = 1 Then
 					printMethod = 1
 				Else
 					printMethod = 2

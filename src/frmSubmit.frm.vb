@@ -26,7 +26,7 @@ Partial Friend Class frmSubmit
         'UPGRADE_WARNING: Dim has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DDA1D92FDA3"'
 		Dim DataFileName As String = New String(Chr(0), 128)
 		Dim PrinterStr As String
-		Dim Initstr As String
+		Dim Initstr As String = New String(Chr(0), 255)
 		Dim RetVal As Integer
 		Dim OutputCommand As String
 		Dim OutputString As String
@@ -44,7 +44,7 @@ Partial Friend Class frmSubmit
 		Dim TempStr As String = New String(Chr(0), 255)
         'UPGRADE_WARNING: Dim has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DDA1D92FDA3"'
 		Dim FileNameStr As String = New String(Chr(0), 255)
-		Dim tmpstr As String
+		Dim tmpstr As String = New String(Chr(0), 255)
 		Dim TempFileName As String = New String(Chr(0), 255)
 		
 		
@@ -111,7 +111,7 @@ Partial Friend Class frmSubmit
 
                                 If UseSystemSpooler = True Then
                                     ' printMethod codes are 0 for the system spooler, 1 for direct
-                                    ' printing (printMode 0) and 2 for the line printer daemon.
+                                    ' printing (printMode 1, raw) and 2 for the line printer daemon (printMode 0).
                                     ' They are passed through Str, so 1 arrives as " 1".
                                     printMethod = 0
                                 Else
@@ -124,7 +124,7 @@ Partial Friend Class frmSubmit
 
                                     ' determine whether the user wants to print directly or through a
                                     ' line printer daemon
-                                    If ipPrinters(cbxPrinters.SelectedIndex).printMode = 0 Then
+                                    If ipPrinters(cbxPrinters.SelectedIndex).printMode = 1 Then
                                         printMethod = 1
                                     Else
                                         printMethod = 2
@@ -175,10 +175,8 @@ Partial Friend Class frmSubmit
                                     ' Str adds a leading space to non-negative numbers, so index 2
                                     ' becomes the INI key " 2".
                                     OutputString = Str(cbxOutput.SelectedIndex)
-                                    ' get the data file
-                                    rc = GetDataFile(PrinterStr, IniStr)
-                                    ' get the data file name
-                                    DatNam = GetDataNameFromPath(IniStr)
+                                    ' the selected model, for spooler and IP printers alike
+                                    DatNam = model
                                     Debug.WriteLine("DataFileName = " & DatNam)
                                     ' get the output command information
                                     InitLen = GetPrivateProfileString("Supported Printers", DatNam, "", PaperString, Len(PaperString), IniFileName)
@@ -252,10 +250,8 @@ Partial Friend Class frmSubmit
                                 ' Get the printer information
                                 PapaerSizeStr = Str(cbxPaperSize.SelectedIndex)
 
-                                ' get the data file
-                                rc = GetDataFile(PrinterStr, IniStr)
-                                ' get the data file name
-                                DatNam = GetDataNameFromPath(IniStr)
+                                ' the selected model, for spooler and IP printers alike
+                                DatNam = model
 
                                 ' retrieve the required information
                                 InitLen = GetPrivateProfileString("Supported Printers", DatNam, "", PaperString, Len(PaperString), IniFileName)
@@ -323,7 +319,7 @@ Partial Friend Class frmSubmit
 
                                     ' determine whether the user wants to print directly or through a
                                     ' line printer daemon
-                                    If ipPrinters(cbxPrinters.SelectedIndex).printMode = 0 Then
+                                    If ipPrinters(cbxPrinters.SelectedIndex).printMode = 1 Then
                                         printMethod = 1
                                     Else
                                         printMethod = 2

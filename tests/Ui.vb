@@ -47,10 +47,18 @@ Friend Module Ui
                                                    End Sub
                          Watchdog.Start()
                          Try
+                             ' Each test starts from no saved settings.
+                             For Each App As String In {"Centreware Tiff Submission Tool", "Solvivo Tiff Submission Tool"}
+                                 If GetAllSettings(App, "Startup Values") IsNot Nothing Then DeleteSetting(App)
+                             Next
                              Body()
                          Catch e As Exception
                              Failure = e
                          Finally
+                             FileClose()
+                             For Each Left As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                 Left.Close()
+                             Next
                              Watchdog.Dispose()
                              RemoveHandler Application.ThreadException, Handler
                              Done.Set()
@@ -142,6 +150,14 @@ Friend Module Ui
 
     ' The jobs that reach the printer stand-in while Body runs, waiting up to 30 s for Count.
     Public Function JobsFrom(ByVal Body As Action, ByVal Count As Integer) As List(Of String)
+        ' Jobs still in the spooler's queues would arrive during Body.
+        For i As Integer = 1 To 150
+            Dim Queue As Process = Process.Start(New ProcessStartInfo("lpstat", "-o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim Waiting As String = Queue.StandardOutput.ReadToEnd()
+            Queue.WaitForExit()
+            If Waiting.Trim() = "" Then Exit For
+            Thread.Sleep(200)
+        Next
         Dim Before As New HashSet(Of String)(Directory.GetFiles(JobFolder, "*.prn"))
         Body()
         Dim Jobs As New List(Of String)

@@ -6,7 +6,7 @@ cd "$(dirname "$0")/.."
 dotnet build tests/tests.vbproj -v q -nologo
 dotnet build stubs/printer/printer.vbproj -v q -nologo
 sh stubs/spooler.sh
-export XTS_JOBS="$(mktemp -d)" HOME="$(mktemp -d)" MONO_IOMAP=all
+export XTS_JOBS="$(mktemp -d)" HOME="$(mktemp -d)" MONO_IOMAP=all MONO_ENV_OPTIONS=--debug
 mono stubs/printer/bin/Debug/net48/printer.exe "$XTS_JOBS" &
 printer=$!
 trap 'kill $printer $xvfb 2>/dev/null || true' EXIT
