@@ -8,10 +8,6 @@ Public Class StartTests
         Return CStr(PrinterSettings.InstalledPrinters.Cast(Of String).ToList().IndexOf(Name))
     End Function
 
-    Private Shared Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
-        Return Parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
-    End Function
-
     ' The window gets its texts, lists the spooler's printers and selects and configures the one
     ' saved, with the job type saved.
     <Fact>
@@ -20,7 +16,7 @@ Public Class StartTests
                 SaveSetting("CentreWare Tiff Submission Tool", "Startup Values", "JobType", "2")
                 Dim Form As frmSubmit = StartForm("Printer", SpoolerIndex("DC220"))
                 Assert.Equal("TIFF Submission Tool", Form.Text)
-                Assert.Empty(AllControls(Form).Where(Function(c) c.Text.StartsWith("??")).Select(Function(c) c.Name))
+                Assert.Empty(Descendants(Form).Where(Function(c) c.Text.StartsWith("??")).Select(Function(c) c.Name))
                 Assert.Equal(PrinterSettings.InstalledPrinters.Cast(Of String).ToArray(), Form.cbxPrinters.Items.Cast(Of String).ToArray())
                 Assert.Equal("DC220", Form.cbxPrinters.Text)
                 Assert.Equal(14, Form.cbxStaple.Items.Count)

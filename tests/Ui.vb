@@ -47,9 +47,10 @@ Friend Module Ui
                                                    End Sub
                          Watchdog.Start()
                          Try
-                             ' Each test starts from no saved settings.
-                             For Each App As String In {"Centreware Tiff Submission Tool", "Solvivo Tiff Submission Tool"}
-                                 If GetAllSettings(App, "Startup Values") IsNot Nothing Then DeleteSetting(App)
+                             ' Each test starts from no saved start values and no IP printers. (The
+                             ' per-model sections stay: Mono loses what is written to a deleted key.)
+                             For Each Section As String() In {({"Centreware Tiff Submission Tool", "Startup Values"}), ({"Solvivo Tiff Submission Tool", "Startup Values"}), ({"Solvivo Tiff Submission Tool", "IP Printers"})}
+                                 If GetAllSettings(Section(0), Section(1)) IsNot Nothing Then DeleteSetting(Section(0), Section(1))
                              Next
                              Body()
                          Catch e As Exception
@@ -135,6 +136,26 @@ Friend Module Ui
         End Try
         Return Seen
     End Function
+
+    ' Answers a file dialog: types FileName and presses Open or Save.
+    Public Function ChooseFile(ByVal FileName As String) As Action(Of Form)
+        Return Sub(Dialog)
+                   Dim All = Descendants(Dialog)
+                   All.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso Not c.Text.Contains("*.")).Text = FileName
+                   All.OfType(Of Button).First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
+               End Sub
+    End Function
+
+    Public Function Descendants(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Descendants(c)))
+    End Function
+
+    ' What a user's click or left mouse press raises on a control.
+    Public Sub Raise(ByVal Target As Control, ByVal EventName As String)
+        Dim Args As EventArgs = EventArgs.Empty
+        If EventName.StartsWith("OnMouse") Then Args = New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)
+        GetType(Control).GetMethod(EventName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
+    End Sub
 
     Private Function MessageText(ByVal Dialog As Form) As String
         Dim Field = Dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
