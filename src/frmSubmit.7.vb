@@ -108,7 +108,8 @@ Partial Friend Class frmSubmit
 			Case Else : Box = cbxStaple
 		End Select
 		If TypeOf Box Is System.Windows.Forms.CheckBox Then
-			Box.Checked = Not Box.Checked
+			' Through CheckState, which raises CheckStateChanged (Mono's Checked does not).
+			Box.CheckState = If(Box.Checked, System.Windows.Forms.CheckState.Unchecked, System.Windows.Forms.CheckState.Checked)
 		ElseIf Box.Items.Count > 0 Then
 			Box.SelectedIndex = (Box.SelectedIndex + 1) Mod Box.Items.Count
 		End If

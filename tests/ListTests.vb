@@ -83,7 +83,7 @@ Public Class ListTests
                 Raise(Form.picOrientation, "OnMouseDown")
                 Assert.Equal(0, Form.cbxOrientation.SelectedIndex)
                 Assert.NotNull(Form.picOrientation.Image)
-                Form.chkPunching.Checked = False
+                Form.chkPunching.CheckState = CheckState.Unchecked
             End Sub)
     End Sub
 End Class

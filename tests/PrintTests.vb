@@ -54,7 +54,7 @@ Public Class PrintTests
                 Form.cbxOrientation.SelectedIndex = 2
                 Form.cbxJobType.SelectedIndex = 2
                 Form.txtJobPassword.Text = "1234"
-                Form.chkPunching.Checked = True
+                Form.chkPunching.CheckState = CheckState.Checked
                 Form.cbxStaple.SelectedIndex = 2
                 Dim Jobs = Submit(Form, 1)
                 AssertJob(Jobs(0), Tiff, "@PJL SET QTY =  2", "@PJL SET DUPLEX = ON", "@PJL SET BINDING = LONGEDGE ",
@@ -99,17 +99,17 @@ Public Class PrintTests
                 Dim Form As frmSubmit = FormWithFiles("DC220", "a.pdf", "b.tif")
                 Dim Pdf As String = Document(Form, 0)
                 Dim Tiff As String = Document(Form, 1)
-                Form.chkBanner.Checked = False
+                Form.chkBanner.CheckState = CheckState.Unchecked
                 Form.cbxStaple.SelectedIndex = 8
                 Form.cbxJobType.SelectedIndex = 1
-                Form.chkUseAccounting.Checked = True
+                Form.chkUseAccounting.CheckState = CheckState.Checked
                 Form.txtUserId.Text = "77"
                 Form.txtPassword.Text = "880"
                 Dim Jobs = Submit(Form, 2)
                 Assert.Equal(Pdf, Jobs(0))
                 AssertJob(Jobs(1), Tiff, "@PJL SET BANNERSHEET = OFF", "@PJL SET FINISH = DUALSTAPLELEFT", "@PJL XSECUREJOB",
                           "@PJL XJOBPASSWORD = 4321", "@PJL SET USERID = ""77""", "@PJL SET ACCOUNTID = ""880""")
-                Form.chkUseAccounting.Checked = False
+                Form.chkUseAccounting.CheckState = CheckState.Unchecked
                 Form.cbxJobType.SelectedIndex = 0
                 Form.Close()
             End Sub)
@@ -130,7 +130,7 @@ Public Class PrintTests
                 Form.cbxStaple.SelectedIndex = 0
                 Form.cbxJobType.SelectedIndex = 1
                 Form.txtJobPassword.Text = "5678"
-                Form.chkUseAccounting.Checked = True
+                Form.chkUseAccounting.CheckState = CheckState.Checked
                 Form.txtUserId.Text = "12"
                 Form.txtPassword.Text = "34"
                 Dim Jobs = Submit(Form, 1)
@@ -144,7 +144,7 @@ Public Class PrintTests
                           "@PJL XCPT <job-accounting-user-id syntax=""name"" xml:space=""preserve"">12</job-accounting-user-id>",
                           "@PJL XCPT <job-accounting-id syntax=""name"" xml:space=""preserve"">34</job-accounting-id>",
                           "@PJL XCPT <job-name syntax=""name"" xml:space=""preserve"">" & Name & "</job-name>")
-                Form.chkUseAccounting.Checked = False
+                Form.chkUseAccounting.CheckState = CheckState.Unchecked
                 Form.cbxJobType.SelectedIndex = 0
                 Form.Close()
             End Sub)

@@ -90,20 +90,22 @@ Public Class StartTests
     <Fact>
     Public Sub ClosingSavesWhatTheNextStartRestores()
         Run(Sub()
-                Dim Form As frmSubmit = StartForm("Printer", SpoolerIndex("DC220"))
-                Form.chkPunching.Checked = True
-                Form.chkBanner.Checked = False
+                Dim Form As frmSubmit = StartForm()
+                SelectPrinter(Form, "DC220")
+                Form.chkPunching.CheckState = CheckState.Checked
+                Form.chkBanner.CheckState = CheckState.Unchecked
                 Form.cbxJobType.SelectedIndex = 1
                 Form.cbxOutput.SelectedIndex = 2
                 Form.Close()
-                Form = StartForm("Printer", SpoolerIndex("DC220"))
+                Form = StartForm()
+                SelectPrinter(Form, "DC220")
                 Assert.True(Form.chkPunching.Checked)
                 Assert.False(Form.chkBanner.Checked)
                 Assert.Equal(1, Form.cbxJobType.SelectedIndex)
                 Assert.Equal(2, Form.cbxOutput.SelectedIndex)
                 Form.cbxJobType.SelectedIndex = 0
-                Form.chkPunching.Checked = False
-                Form.chkBanner.Checked = True
+                Form.chkPunching.CheckState = CheckState.Unchecked
+                Form.chkBanner.CheckState = CheckState.Checked
                 Form.cbxOutput.SelectedIndex = 0
                 Form.Close()
             End Sub)

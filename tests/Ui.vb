@@ -13,6 +13,7 @@ Imports System.Drawing.Printing
 Friend Module Ui
     Private ReadOnly Work As New System.Collections.Concurrent.BlockingCollection(Of Action)
     Private UiThread As Thread
+    Private AnswerDepth As Integer
 
     ' Runs Body on the forms' thread and returns when it is done, rethrowing what it threw.
     Public Sub Run(ByVal Body As Action)
@@ -54,7 +55,7 @@ Friend Module Ui
                              Next
                              Body()
                          Catch e As Exception
-                             Failure = e
+                             Failure = If(Failure, e)
                          Finally
                              FileClose()
                              For Each Left As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -113,10 +114,15 @@ Friend Module Ui
     ''' </summary>
     Public Function Answering(ByVal Body As Action, Optional ByVal Answer As Action(Of Form) = Nothing) As List(Of String)
         Dim Seen As New List(Of String)
-        Dim Handled As New HashSet(Of Form)
+        ' Dialogs already open belong to an outer answer.
+        Dim Handled As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
         Dim Timer As New System.Windows.Forms.Timer()
+        ' Only the innermost answer takes new dialogs.
+        AnswerDepth += 1
+        Dim Depth As Integer = AnswerDepth
         Timer.Interval = 100
         AddHandler Timer.Tick, Sub()
+                                   If Depth <> AnswerDepth Then Exit Sub
                                    For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
                                        If Not Dialog.Modal OrElse Handled.Contains(Dialog) Then Continue For
                                        Handled.Add(Dialog)
@@ -124,7 +130,8 @@ Friend Module Ui
                                        If Answer Is Nothing OrElse Dialog.GetType().Name = "MessageBoxForm" Then
                                            Dialog.Close()
                                        Else
-                                           Answer(Dialog)
+                                           ' Outside the tick, so that a dialog the answer opens is answered too.
+                                           Dialog.BeginInvoke(New MethodInvoker(Sub() Answer(Dialog)))
                                        End If
                                    Next
                                End Sub
@@ -133,6 +140,7 @@ Friend Module Ui
             Body()
         Finally
             Timer.Dispose()
+            AnswerDepth -= 1
         End Try
         Return Seen
     End Function
@@ -170,8 +178,8 @@ Friend Module Ui
     End Property
 
     ' The jobs that reach the printer stand-in while Body runs, waiting up to 30 s for Count.
-    Public Function JobsFrom(ByVal Body As Action, ByVal Count As Integer) As List(Of String)
-        ' Jobs still in the spooler's queues would arrive during Body.
+    ' Waits until the spooler's queues are empty (a printing queue can change the printers' order).
+    Private Sub WaitForIdleSpooler()
         For i As Integer = 1 To 150
             Dim Queue As Process = Process.Start(New ProcessStartInfo("lpstat", "-o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Dim Waiting As String = Queue.StandardOutput.ReadToEnd()
@@ -179,6 +187,10 @@ Friend Module Ui
             If Waiting.Trim() = "" Then Exit For
             Thread.Sleep(200)
         Next
+    End Sub
+
+    Public Function JobsFrom(ByVal Body As Action, ByVal Count As Integer) As List(Of String)
+        WaitForIdleSpooler()
         Dim Before As New HashSet(Of String)(Directory.GetFiles(JobFolder, "*.prn"))
         Body()
         Dim Jobs As New List(Of String)
@@ -189,6 +201,7 @@ Friend Module Ui
             Thread.Sleep(200)
         Loop
         Assert.Equal(Count, Jobs.Count)
+        WaitForIdleSpooler()
         Return Jobs
     End Function
 
