@@ -176,6 +176,9 @@ Partial Friend Class frmSubmit
 
 		cbxPrinters.Items.Clear()
 		If UseSystemSpooler Then
+			' Mono orders InstalledPrinters one way on its first reading and another on every later
+			' one, which the other callers get; a first reading settles it.
+			cnt = System.Drawing.Printing.PrinterSettings.InstalledPrinters.Count
 			For Each printerobject In System.Drawing.Printing.PrinterSettings.InstalledPrinters
 				cbxPrinters.Items.Add(printerobject)
 			Next printerobject
