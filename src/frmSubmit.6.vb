@@ -79,7 +79,7 @@ Partial Friend Class frmSubmit
 		optDirectPrinting.Text = myManager.GetString("str16050")
 		_SSTab1_TabPage3.Text = myManager.GetString("str16044")
 		lblTitle.Text = myManager.GetString("str16000")
-		lblVersion.Text = myManager.GetString("str16045") & " " & System.Windows.Forms.Application.ProductVersion
+		lblVersion.Text = myManager.GetString("str16045") & " " & myAssembly.GetName().Version.ToString()
 		lblCopyRight.Text = myManager.GetString("str16046")
 		lblWinVer.Text = myManager.GetString("str16047")
 		lblAdobe.Text = myManager.GetString("str16048")
