@@ -105,11 +105,11 @@ Partial Friend Class frmSubmit
 		InitialSetup = False
 		FillPaperSummary()
 
+		' Each new Dir1 path (getAppPath's above, this one) fills the file pane through Dir1_Change.
 		SavedPath = GetSetting("Centreware Tiff Submission Tool", "Startup Values", "Path", "")
 		If SavedPath <> "" AndAlso System.IO.Directory.Exists(SavedPath) Then
 			Dir1.Path = SavedPath
 		End If
-		FillListViewBox()
 	End Sub
 
 	''' <summary>
