@@ -40,9 +40,13 @@ Module Printer
         Worker.Start()
     End Sub
 
-    ' The job appears under its name only once it is complete.
+    ' The job appears under its name only once it is complete; numbers that files in the folder
+    ' already have (jobs of an earlier start) are passed over.
     Private Sub SaveJob(ByVal Name As String, ByVal Data() As Byte)
-        Dim FileName As String = Path.Combine(Folder, Name & "-" & Interlocked.Increment(JobCount) & ".prn")
+        Dim FileName As String
+        Do
+            FileName = Path.Combine(Folder, Name & "-" & Interlocked.Increment(JobCount) & ".prn")
+        Loop While File.Exists(FileName) OrElse File.Exists(FileName & ".part")
         File.WriteAllBytes(FileName & ".part", Data)
         File.Move(FileName & ".part", FileName)
     End Sub
