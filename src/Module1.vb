@@ -90,7 +90,7 @@ Module Module1
     Public HotFolder As String
     Public OutFolder As String
     Public DirPath As String
-    Public model As String
+    Public model As String = ""
     Public ShowUnsupportedWarning As Boolean
     Public IniFileName As String
     Public HelpFilePath As String
