@@ -5,8 +5,9 @@ Imports VB = Microsoft.VisualBasic
 Partial Friend Class frmSubmit
 	Inherits System.Windows.Forms.Form
 
-	' Writes one family's option lines into the open header file (file number 1).
-	Private Delegate Sub HeaderWriter(ByVal FileName As String, ByVal FileExtension As String)
+	' Writes one family's option lines into the open header file (file number 1); JobPassword as
+	' SubmitList checked it.
+	Private Delegate Sub HeaderWriter(ByVal FileName As String, ByVal JobPassword As String)
 
 	' Finishing for each staple entry of the DocCentre list; the XPIF list starts at index 6.
 	Private ReadOnly FinishNames() As String = {"NONE", "STAPLE", "STAPLETOPLEFT", "STAPLETOPRIGHT", "PUNCH2", "PUNCH3", "STAPLEBOTTOMLEFT", "STAPLEBOTTOMRIGHT", "DUALSTAPLELEFT", "DUALSTAPLETOP", "DUALSTAPLERIGHT", "DUALSTAPLEBOTTOM", "BOOKLET", "FOLD", "COVER"}
@@ -290,7 +291,7 @@ Partial Friend Class frmSubmit
 					TempFileName = GetTemporaryFileName()
 					FileOpen(1, TempFileName, OpenMode.Output)
 					PrintLine(1, Chr(27) & "%-12345X@PJL COMMENT Obrefen Corp.")
-					WriteHeader(FileName, FileExtension)
+					WriteHeader(FileName, JobPassword)
 					If FileExtension = "tif" Or FileExtension = "tiff" Then
 						PrintLine(1, "@PJL ENTER LANGUAGE = TIFF")
 					End If
@@ -315,7 +316,7 @@ Partial Friend Class frmSubmit
 		SubmitList(AddressOf WriteDocCentreHeader, SecurePassword)
 	End Sub
 
-	Private Sub WriteDocCentreHeader(ByVal FileName As String, ByVal FileExtension As String)
+	Private Sub WriteDocCentreHeader(ByVal FileName As String, ByVal JobPassword As String)
 		PrintLine(1, "@PJL COMMENT XRXbegin")
 		If udCopies.Text <> "1" Then PrintLine(1, "@PJL SET QTY =  " & udCopies.Text)
 		If cbxOutput.SelectedIndex > 0 Then PrintLine(1, "@PJL SET OUTBIN =  " & ModelIniValue("DestOptions", cbxOutput.SelectedIndex))
@@ -332,7 +333,7 @@ Partial Friend Class frmSubmit
 		Select Case cbxJobType.SelectedIndex
 			Case 1
 				PrintLine(1, "@PJL XSECUREJOB")
-				PrintLine(1, "@PJL XJOBPASSWORD = " & GetSetting("CentreWare TIFF Submission Tool", "Startup Values", "SecurePassword", ""))
+				PrintLine(1, "@PJL XJOBPASSWORD = " & JobPassword)
 			Case 2
 				PrintLine(1, "@PJL XPROOFJOB")
 		End Select
@@ -365,7 +366,7 @@ Partial Friend Class frmSubmit
 		SubmitList(AddressOf WriteXPIFHeader, JobPassword)
 	End Sub
 
-	Private Sub WriteXPIFHeader(ByVal FileName As String, ByVal FileExtension As String)
+	Private Sub WriteXPIFHeader(ByVal FileName As String, ByVal JobPassword As String)
 		Dim Sides() As String = {"", "one-sided", "two-sided-long-edge", "two-sided-short-edge"}
 		PrintLine(1, "@PJL XCPT <?xml version=""1.0"" encoding=""UTF-8""?>")
 		PrintLine(1, "@PJL XCPT <xpif version=""1.0"" xml:lang=""en"">")
@@ -381,7 +382,7 @@ Partial Friend Class frmSubmit
 		If chkPunching.CheckState = System.Windows.Forms.CheckState.Checked Then WriteXPIF("value", "enum", "5")
 		PrintLine(1, "@PJL XCPT </finishings>")
 		If cbxJobType.SelectedIndex > 0 Then
-			WriteXPIF("job-password", "octetString", txtJobPassword.Text)
+			WriteXPIF("job-password", "octetString", JobPassword)
 			WriteXPIF("job-password-encryption", "keyword", "none")
 		End If
 		If chkUseAccounting.CheckState = System.Windows.Forms.CheckState.Checked Then
