@@ -24,6 +24,8 @@ Friend Class dlgConfigPrinters
     ''' Edit sets this to True and Add sets it to False before showing frmAddIPPrinter.
     ''' </summary>
     Public ipPrinterEditMode As Boolean
+    ' Set by OK just before it closes, so that closing does not save a second time.
+    Private bSaved As Boolean
     Dim m_IsInitializing As Boolean
     Private Property IsInitializing() As Boolean
         Get
@@ -267,7 +269,7 @@ Friend Class dlgConfigPrinters
         ' save cnt
         SaveSetting("Solvivo Tiff Submission Tool", "Startup Values", "PrinterAddressArrayCnt", CStr(cnt))
         ' delete registry area if printerAddress 0
-        checkreg = GetSetting("Solvivo Tiff Submission Tool", "IP Printers", "PrinterAddress0", "")
+        checkreg = GetSetting("Solvivo Tiff Submission Tool", "IP Printers", "PrinterAddress" & Str(0), "")
         If checkreg <> "" Then
             ' With no key given, DeleteSetting removes the whole "IP Printers" section. cmdOK then
             ' writes back entries 0..count-1 from the array, so no higher-numbered entries remain.
@@ -303,7 +305,15 @@ Friend Class dlgConfigPrinters
             frmSubmit.DefInstance.DisableTab(False)
         End If
 		' unload me
+		bSaved = True
 		Me.Close()
+	End Sub
+	
+	' Add and Remove have already saved the new count, so closing with the close box saves the
+	' printers as OK does.
+	Private Sub dlgConfigPrinters_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+		If Not bSaved Then cmdOK_Click(cmdOK, eventArgs)
+		bSaved = False
 	End Sub
 	
 	Private Sub lstPrinters_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstPrinters.SelectedIndexChanged
