@@ -68,6 +68,8 @@ Friend Class frmSelectPaper
 			If cbxType.SelectedIndex > - 1 Then cbxType.SelectedIndex = 0
 			
 		Else
+			cbxColor.Visible = True
+			cbxType.Visible = True
 			lblColor.Visible = True
 			lblType.Visible = True
 		End If
@@ -86,7 +88,7 @@ Friend Class frmSelectPaper
 	
 	Private Sub cmdDefaults_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDefaults.Click
 		' Each assignment fires its handler. Tray goes last, so its handler builds the final
-		' summary and shows the type and colour labels again.
+		' summary and shows the type and colour boxes and labels again.
 		cbxType.SelectedIndex = 0
 		cbxColor.SelectedIndex = 0
 		cbxSize.SelectedIndex = 0
@@ -253,8 +255,8 @@ Friend Class frmSelectPaper
 		'************************ TRAYS *******************************
 		strKey = "SupportsTrays"
 		numTrays = GetPrivateProfileInt(strBuffer, strKey, 0, IniFileName)
-		' Nonzero means the model has trays. Otherwise one disabled placeholder item is shown and
-		' iPaperTray is not applied.
+		' Nonzero means the model has trays. Otherwise one disabled placeholder item is shown
+		' selected and iPaperTray is not applied.
 		If numTrays Then
 			cbxTray.Items.Clear()
 			cbxTray.Enabled = True
@@ -278,6 +280,7 @@ Friend Class frmSelectPaper
 		Else
 			cbxTray.Items.Clear()
 			cbxTray.Items.Add(frmSubmit.DefInstance.myManager.GetString("str2300"))
+			cbxTray.SelectedIndex = 0
 			cbxTray.Enabled = False
 		End If
 		
