@@ -272,7 +272,7 @@ Partial Friend Class frmSubmit
 			End If
 			ListView1.Items.AddRange(New System.Windows.Forms.ListViewItem() {LItem})
 		Next X
-		If Dir1.DirListCount = 0 And InStr(3, Dir1.Path, "\", CompareMethod.Text) > 0 Then
+		If Dir1.DirListCount = 0 And VB.Len(Dir1.Path) > 3 Then
 			bAtRoot = True
 		End If
 		cmdUpDir.Enabled = bAtRoot
@@ -618,6 +618,9 @@ Partial Friend Class frmSubmit
                 FileClose(1)
             End If
 		Catch e As Exception
+			FileClose(1)
+			' Cancel raises a COMException; any other error is a failed write.
+			If Not TypeOf e Is System.Runtime.InteropServices.COMException Then MsgBox(e.Message, MsgBoxStyle.Critical)
 			CommonDialog1.InitDir = TmpPath
 		End Try
 	End Sub
@@ -641,8 +644,8 @@ Partial Friend Class frmSubmit
                 ' entries are not checked for duplicates.
                 lvSubmit.Items.Clear()
                 Do While Not EOF(1)
-                    Input(1, sFileName)
-                    If GetExtension(sFileName) = "pdf" Then
+                    sFileName = LineInput(1)
+                    If LCase(GetExtension(sFileName)) = "pdf" Then
                         lvSubmit.Items.Add(sFileName, 2)
                     Else
                         lvSubmit.Items.Add(sFileName, 1)
@@ -654,6 +657,9 @@ Partial Friend Class frmSubmit
                 cmdExportFL.Enabled = True
             End If
         Catch e As Exception
+            FileClose(1)
+            ' Cancel raises a COMException; any other error is a failed read.
+            If Not TypeOf e Is System.Runtime.InteropServices.COMException Then MsgBox(e.Message, MsgBoxStyle.Critical)
             CommonDialog1.InitDir = TmpPath
         End Try
 	End Sub
