@@ -71,7 +71,7 @@ Module Module1
     ''' SetTrayTip reuse the hwnd and uID set here, so AddToTray must run first.
     ''' </summary>
     Private TheData As NOTIFYICONDATA
-    Public Declare Function Shell_NotifyIcon Lib "shell32.dll" Alias "Shell_NotifyIconA" (ByVal dwMessage As Long, ByVal lpData As NOTIFYICONDATA) As Long
+    Public Declare Function Shell_NotifyIcon Lib "shell32.dll" Alias "Shell_NotifyIconA" (ByVal dwMessage As Integer, ByRef lpData As NOTIFYICONDATA) As Integer
     ''' <summary>
     ''' One IP printer, as dlgConfigPrinters stores it and frmSubmit lists it.
     ''' </summary>

@@ -628,7 +628,7 @@ MsgError:
                 CurEntry = CurEntry + 1
             Loop
             picStaple.Enabled = True
-            If cbxStaple.Items.Count > 0 Then
+            If cbxStaple.Items.Count > 1 Then
                 cbxStaple.SelectedIndex = 1 '1=> Staple Corner
             End If
             cbxStaple.Enabled = True
@@ -738,6 +738,7 @@ MsgError:
             If cbxPaperSize.Items.Count > 0 Then
                 cbxPaperSize.SelectedIndex = 0
             End If
+            cbxDuplex.Items.Clear()
             cbxDuplex.Items.Add(myManager.GetString("str14117"))
             If cbxDuplex.Items.Count > 0 Then
                 cbxDuplex.SelectedIndex = 0

@@ -31,7 +31,7 @@ Partial Friend Class frmSubmit
         If bDocCentre Then
             chkBanner.CheckState = System.Windows.Forms.CheckState.Checked
             ' Index 1 needs at least two entries in cbxStaple.
-            If cbxStaple.Items.Count > 0 Then cbxStaple.SelectedIndex = 1
+            If cbxStaple.Items.Count > 1 Then cbxStaple.SelectedIndex = 1
         Else
             chkBanner.CheckState = System.Windows.Forms.CheckState.Unchecked
             If cbxStaple.Items.Count > 0 Then cbxStaple.SelectedIndex = 0

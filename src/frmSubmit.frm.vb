@@ -96,7 +96,7 @@ Partial Friend Class frmSubmit
                 For BannerCounter = 0 To lvSubmit.Items.Count - 1
                     ' Files with other extensions are not sent. They are still removed by the
                     ' Clear after the loop.
-                    FileExtension = GetExtension(lvSubmit.Items.Item(BannerCounter).Text)
+                    FileExtension = LCase(GetExtension(lvSubmit.Items.Item(BannerCounter).Text))
 					
 					Select Case FileExtension
                         'UPGRADE_WARNING: Couldn't resolve default property of object lvsubmit.ListItems().Key. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"'
@@ -260,6 +260,7 @@ Partial Friend Class frmSubmit
                                 InitLen = GetPrivateProfileString(PaperString, "PJLStrings", "", Initstr, Len(tmpstr), IniFileName)
 
                                 ' get the constant
+                                PaperTemp = New String(Chr(0), 255)
                                 InitLen = GetPrivateProfileString(PaperCommand, PapaerSizeStr, "", PaperTemp, Len(PaperTemp), IniFileName)
                                 ' Trim to the copied length, as for the output bin. A missing key
                                 ' gives an empty string here.
@@ -754,7 +755,7 @@ NextFile:
 		chkPunching.CheckState = System.Windows.Forms.CheckState.Unchecked
         If bDocCentre = True Then
             chkBanner.CheckState = System.Windows.Forms.CheckState.Checked
-            If cbxStaple.Items.Count > 0 Then
+            If cbxStaple.Items.Count > 1 Then
                 cbxStaple.SelectedIndex = 1
             End If
         Else
