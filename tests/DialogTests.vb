@@ -70,6 +70,21 @@ Public Class DialogTests
                 Assert.Equal({"127.0.0.2 port 515 queue a", "127.0.0.3 port 515 queue b"}, Form.cbxPrinters.Items.Cast(Of String).ToArray())
                 Form.cbxPrinters.SelectedIndex = 1
                 Assert.Equal(9, Form.cbxStaple.Items.Count)
+                ' The close box keeps a removal and an addition as OK does.
+                Answering(Sub() Form.cmdAddPrinter.PerformClick(),
+                          Sub(d)
+                              If TypeOf d Is frmAddIPPrinter Then
+                                  CType(d, frmAddIPPrinter).txtAddress.Text = "127.0.0.8"
+                                  CType(d, frmAddIPPrinter).cmdOK.PerformClick()
+                                  Exit Sub
+                              End If
+                              Dim Dialog As dlgConfigPrinters = d
+                              Dialog.lstPrinters.SelectedIndex = 0
+                              Dialog.cmdRemove.PerformClick()
+                              Dialog.cmdAdd.PerformClick()
+                              Dialog.Close()
+                          End Sub)
+                Assert.Equal({"127.0.0.3 port 515 queue b", "127.0.0.8 port 9100"}, Form.cbxPrinters.Items.Cast(Of String).ToArray())
                 Form.optSystemSpooler.Checked = True
             End Sub)
     End Sub
@@ -186,9 +201,37 @@ Public Class DialogTests
                                     Assert.Equal(3, Dialog.cbxSize.SelectedIndex)
                                     Dialog.cbxTray.SelectedIndex = 2
                                     Assert.Equal("Document Body: A4 (210 x 297 mm), Tray 2", Dialog.lblSummary.Text)
+                                    Dialog.cbxTray.SelectedIndex = 0
+                                    Assert.True(Dialog.cbxType.Visible And Dialog.cbxColor.Visible)
                                     Dialog.cmdCancel.PerformClick()
                                 End Sub)
                 Assert.Equal(0S, iPaperTray)
+            End Sub)
+    End Sub
+
+    ' A DocCentre model without staples or trays: the defaults keep the one staple entry, and
+    ' Select Paper selects the tray placeholder and keeps type and colour.
+    <Fact>
+    Public Sub AModelWithoutStaplesOrTrays()
+        Run(Sub()
+                Dim Form As frmSubmit = StartForm()
+                Dim Ini As String = Path.Combine(NewFolder(), "xcwtiff.ini")
+                File.WriteAllText(Ini, File.ReadAllText(IniFileName.Replace("\"c, "/"c)).Replace("SupportsStaple=1", "SupportsStaple=0").Replace("SupportsTrays=1", "SupportsTrays=0"))
+                IniFileName = VbPath(Ini)
+                SelectPrinter(Form, "DC220")
+                Form.SSTab1.SelectedIndex = 1
+                Form.cmdPoutDefaults.PerformClick()
+                Form.cmdDefaultAll.PerformClick()
+                Assert.Equal(0, Form.cbxStaple.SelectedIndex)
+                Answering(Sub() GetType(frmSubmit).GetMethod("cmdAdvancedPaper_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, {Form, EventArgs.Empty}),
+                          Sub(d)
+                              Dim Dialog As frmSelectPaper = d
+                              Assert.Equal(0, Dialog.cbxTray.SelectedIndex)
+                              Dialog.cbxType.SelectedIndex = 1
+                              Assert.Equal("Document Body: Not Specified, Type: Plain, Color: Not Specified", Dialog.lblSummary.Text)
+                              Dialog.cmdOK.PerformClick()
+                          End Sub)
+                Assert.Equal({0S, 1S}, {iPaperTray, iPaperType})
             End Sub)
     End Sub
 

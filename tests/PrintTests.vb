@@ -47,6 +47,11 @@ Public Class PrintTests
         Run(Sub()
                 Dim Form As frmSubmit = FormWithFiles("NS900", "scan.tif")
                 Dim Tiff As String = Document(Form, 0)
+                ' A second file, with an upper-case name as an imported list can hold it.
+                Dim Folder As String = Path.GetDirectoryName(Form.lvSubmit.Items(0).Text.Replace("\"c, "/"c))
+                File.Copy(Path.Combine(Folder, "scan.tif"), Path.Combine(Folder, "SCAN2.TIF"))
+                File.WriteAllLines(Path.Combine(Folder, "list.exp"), {VbPath(Folder) & "\scan.tif", VbPath(Folder) & "\SCAN2.TIF"})
+                Answering(Sub() Form.cmdImportFL.PerformClick(), ChooseFile(Path.Combine(Folder, "list.exp")))
                 Form.udCopies.Value = 2
                 Form.cbxDuplex.SelectedIndex = 2
                 Form.cbxPaperSize.SelectedIndex = 3
@@ -56,7 +61,8 @@ Public Class PrintTests
                 Form.txtJobPassword.Text = "1234"
                 Form.chkPunching.CheckState = CheckState.Checked
                 Form.cbxStaple.SelectedIndex = 2
-                Dim Jobs = Submit(Form, 1)
+                Dim Jobs = Submit(Form, 2)
+                AssertJob(Jobs(1), Tiff, "@PJL SET PAPER =  A4", "@PJL ENTER LANGUAGE = TIFF")
                 AssertJob(Jobs(0), Tiff, "@PJL SET QTY =  2", "@PJL SET DUPLEX = ON", "@PJL SET BINDING = LONGEDGE ",
                           "@PJL SET PAPER =  A4", "@PJL SET OUTBIN =  TOP", "@PJL SET ORIENTATION = LANDSCAPE",
                           "@PJL XSECUREJOB", "@PJL XJOBPASSWORD = 1234", "@PJL SET XPUNCH = PUNCH",
