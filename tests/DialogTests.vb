@@ -182,7 +182,7 @@ Public Class DialogTests
         Run(Sub()
                 Dim Form As frmSubmit = StartForm()
                 SelectPrinter(Form, "NS900")
-                Dim Open As Action = Sub() GetType(frmSubmit).GetMethod("cmdAdvancedPaper_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, {Form, EventArgs.Empty})
+                Dim Open As Action = Sub() Raise(Form.cmdAdvancedPaper, "OnClick")
                 Answering(Open, Sub(d)
                                     Dim Dialog As frmSelectPaper = d
                                     Assert.Equal(5, Dialog.cbxSize.Items.Count)
@@ -223,7 +223,7 @@ Public Class DialogTests
                 Form.cmdPoutDefaults.PerformClick()
                 Form.cmdDefaultAll.PerformClick()
                 Assert.Equal(0, Form.cbxStaple.SelectedIndex)
-                Answering(Sub() GetType(frmSubmit).GetMethod("cmdAdvancedPaper_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, {Form, EventArgs.Empty}),
+                Answering(Sub() Raise(Form.cmdAdvancedPaper, "OnClick"),
                           Sub(d)
                               Dim Dialog As frmSelectPaper = d
                               Assert.Equal(0, Dialog.cbxTray.SelectedIndex)
