@@ -40,7 +40,7 @@ Friend Class frmAddIPPrinter
 	
 	
 	Private Sub cmdHelp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdHelp.Click
-		WinHelp(GetActiveWindow(), HelpFilePath, 3, 0)
+		WinHelp(GetActiveWindow(), HelpFilePath, HELP_INDEX, 0)
 	End Sub
 	
 	

@@ -100,7 +100,7 @@ Friend Class frmPassWord
 	End Sub
 	
     Private Sub cmdHelp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdHelp.Click
-        Call WinHelp(GetActiveWindow(), HelpFilePath, 3, 0)
+        Call WinHelp(GetActiveWindow(), HelpFilePath, HELP_INDEX, 0)
 	End Sub
 	
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click

@@ -544,14 +544,14 @@ Partial Friend Class frmSubmit
 		
 		'UPGRADE_WARNING: Set property picPunch.Picture may fire PictureChanged(). Click for more: 'ms-help://MS.VSCC.V90/dv_commoner/local/redirect.htm?keyword="2EED02CB-5C0E-4DC1-AE94-4FAA3A30F51A"'
 		picPunch.Image = Nothing
-		' A CheckState of 0 means unchecked. When checked, the image depends on whether locale
-		' setting 7 reads "GBR", compared case-insensitively.
-		If chkPunching.CheckState = 0 Then
+		' When checked, the image depends on whether the locale's country abbreviation is
+		' GREAT_BRITAIN, compared case-insensitively.
+		If chkPunching.CheckState = System.Windows.Forms.CheckState.Unchecked Then
 			picPunch.Image = LoadBitmapFromResource("bmp156", Color.Fuchsia)
 		Else
 
 
-            If StrComp(GetLocaleSetting(7), "GBR", CompareMethod.Text) = 0 Then
+            If StrComp(GetLocaleSetting(LOCALE_SABBREVCTRYNAME), GREAT_BRITAIN, CompareMethod.Text) = 0 Then
                 picPunch.Image = LoadBitmapFromResource("bmp159", Color.Fuchsia)
             Else
                 picPunch.Image = LoadBitmapFromResource("bmp149", Color.Fuchsia)

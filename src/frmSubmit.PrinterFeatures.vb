@@ -575,7 +575,7 @@ MsgError:
             Else
                 chkBanner.CheckState = i
             End If
-            If chkBanner.CheckState = 1 Then
+            If chkBanner.CheckState = System.Windows.Forms.CheckState.Checked Then
                 picBanner.Image = LoadBitmapFromResource("bmp128", System.Drawing.Color.Fuchsia)
             Else
                 picBanner.Image = LoadBitmapFromResource("bmp129", System.Drawing.Color.Fuchsia)
@@ -649,9 +649,9 @@ MsgError:
             gbxPunching.Enabled = True
             picPunch.Enabled = True
             chkPunching.CheckState = CShort(GetSetting("Centreware Tiff Submission Tool", "Startup Values", "Punching", 0))
-            If chkPunching.CheckState = 1 Then
+            If chkPunching.CheckState = System.Windows.Forms.CheckState.Checked Then
                 ' The punch picture depends on locale setting 7 matching GBR, ignoring case.
-                If StrComp(GetLocaleSetting(7), "GBR", CompareMethod.Text) = 0 Then
+                If StrComp(GetLocaleSetting(LOCALE_SABBREVCTRYNAME), GREAT_BRITAIN, CompareMethod.Text) = 0 Then
                     'Bunch of different image for Great Britan Location
                     picPunch.Image = LoadBitmapFromResource("bmp159", System.Drawing.Color.Fuchsia)
                 Else
@@ -921,7 +921,7 @@ MsgError:
     Private Function bUseAdvancedFeatures() As Boolean
         'If no options are selected then return false.  Printing may occur
         'using the base features (i.e. no special option call is required).
-        If udCopies.Text = "1" And chkUseAccounting.CheckState = 0 And cbxDuplex.SelectedIndex = 0 And cbxPaperSize.SelectedIndex = 0 And cbxOrientation.SelectedIndex = 0 And cbxOutput.SelectedIndex = 0 And chkBanner.CheckState = 1 And cbxStaple.SelectedIndex = 1 And cbxJobType.SelectedIndex = 0 Then
+        If udCopies.Text = "1" And chkUseAccounting.CheckState = System.Windows.Forms.CheckState.Unchecked And cbxDuplex.SelectedIndex = 0 And cbxPaperSize.SelectedIndex = 0 And cbxOrientation.SelectedIndex = 0 And cbxOutput.SelectedIndex = 0 And chkBanner.CheckState = System.Windows.Forms.CheckState.Checked And cbxStaple.SelectedIndex = 1 And cbxJobType.SelectedIndex = 0 Then
             ' Reached only when every option matches the startup state AutoConfigure sets up:
             ' copies "1", accounting off, index 0 for duplex, paper size, orientation, output and
             ' job type, banner checked and staple index 1. Copies are compared as text, so "01"

@@ -50,7 +50,7 @@ Partial Friend Class frmUnsupported
         If IsInitializing Then Exit Sub
 
         ' Only Unchecked (0) keeps the warning on; Checked and Indeterminate both turn it off.
-        If chkDontShow.CheckState = 0 Then
+        If chkDontShow.CheckState = System.Windows.Forms.CheckState.Unchecked Then
             ShowUnsupportedWarning = True
         Else
             ShowUnsupportedWarning = False
