@@ -126,11 +126,11 @@ Module Module1
         ' The icon is identified by this ID together with the window handle; the later calls must
         ' send the same pair.
         TheData.uID = 0
-        TheData.hwnd = CInt(frm.Handle.ToInt32)
+        TheData.hwnd = frm.Handle.ToInt32
         ' Len counts six Integers plus the 64-character tip: 24 + 64 = 88 bytes, the same as the
         ' ANSI marshalled size.
         TheData.cbSize = Len(TheData) 'VB IDE
-        TheData.hIcon = CInt(frm.Icon.Handle.ToInt32)
+        TheData.hIcon = frm.Icon.Handle.ToInt32
 
         ' Flags come to 3 (icon and callback message). No tip is sent here; SetTrayTip adds it
         ' later.

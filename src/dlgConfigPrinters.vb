@@ -83,7 +83,7 @@ Friend Class dlgConfigPrinters
         lstPrinters.Items.Clear()
         ' If no count is stored, the default of "0" gives an empty list. A non-numeric stored
         ' value makes CShort throw.
-        cnt = CShort(GetSetting("Solvivo Tiff Submission Tool", "Startup Values", "PrinterAddressArrayCnt", CStr(0)))
+        cnt = CShort(GetSetting("Solvivo Tiff Submission Tool", "Startup Values", "PrinterAddressArrayCnt", "0"))
 
         ' retrieve number of printers
         If cnt > 0 Then
@@ -134,7 +134,7 @@ Friend Class dlgConfigPrinters
 			If Len(ipPrinterAddress) > 0 Then
 				' add the new printer but only it all text boxes have been filled
 				' get number of stored printers
-				cnt = CShort(GetSetting("Solvivo Tiff Submission Tool", "Startup Values", "PrinterAddressArrayCnt", CStr(0)))
+				cnt = CShort(GetSetting("Solvivo Tiff Submission Tool", "Startup Values", "PrinterAddressArrayCnt", "0"))
 				' increment by one since we are going to add a new one
 				cnt = cnt + 1
 				' and save it since strictly speaking it doesnt exist yet
@@ -225,7 +225,7 @@ Friend Class dlgConfigPrinters
 		lstPrinters.Items.RemoveAt(selName)
 		' also delete registry entries
         'First get the number of ipprinters
-		cnt = CShort(GetSetting("Solvivo Tiff Submission Tool", "Startup Values", "PrinterAddressArrayCnt", CStr(0)))
+		cnt = CShort(GetSetting("Solvivo Tiff Submission Tool", "Startup Values", "PrinterAddressArrayCnt", "0"))
 		' now copy the array while leaving out the item
         Dim tmpipPrinters() As ipPrinter ' temporary array
         Dim cnt2, cnt3 As Short ' count variables
@@ -283,7 +283,7 @@ Friend Class dlgConfigPrinters
 	Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
         Dim num As Short
 		' save UNC path array and count variable
-		cnt = CShort(GetSetting("Solvivo Tiff Submission Tool", "Startup Values", "PrinterAddressArrayCnt", CStr(0)))
+		cnt = CShort(GetSetting("Solvivo Tiff Submission Tool", "Startup Values", "PrinterAddressArrayCnt", "0"))
 		If cnt > 0 Then
 			' 0..x-1 means that cnt however should be number of entries in UNC array
 			cnt = cnt - 1

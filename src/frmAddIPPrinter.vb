@@ -107,7 +107,7 @@ Friend Class frmAddIPPrinter
             retName = Str(i)
             retValue = GetPrivateProfileInt(retKey, retName, 0, IniFileName)
             ' The ini value is a string resource number. For example, 15030 looks up "str15030".
-            St = frmSubmit.DefInstance.myManager.GetString("str" & CStr(retValue))
+            St = frmSubmit.DefInstance.myManager.GetString("str" & retValue)
             ' When no string is found, retValue keeps its nonzero value, so the loop goes on to
             ' the next entry instead of stopping.
             If Not St Is Nothing Then
@@ -147,7 +147,7 @@ Friend Class frmAddIPPrinter
 		' The designer sets optRAW.Checked while the controls are still being configured.
 		If IsInitializing Then Exit Sub
 		' The button being unchecked raises CheckedChanged too. Only the newly checked one acts.
-		If CBool(eventSender.Checked) Then
+		If eventSender.Checked Then
 			If optLPR.Checked = True Then
 				optRAW.Checked = False
 			End If
@@ -159,7 +159,7 @@ Friend Class frmAddIPPrinter
 	
 	Private Sub optRAW_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optRAW.CheckedChanged
 		If IsInitializing Then Exit Sub
-		If CBool(eventSender.Checked) Then
+		If eventSender.Checked Then
 			If optRAW.Checked = True Then
 				optLPR.Checked = False
 			End If

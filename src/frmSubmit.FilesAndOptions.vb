@@ -10,7 +10,6 @@ Partial Friend Class frmSubmit
 	''' </summary>
 	Private Sub AddFileName(ByRef FileName As String)
 		Dim bDupe As Boolean
-		Dim X As Short
 		Dim Y As Short
 		Dim LItem As System.Windows.Forms.ListViewItem
 		Dim TestFile As String
@@ -294,10 +293,8 @@ Partial Friend Class frmSubmit
 		Dim LastSlashPosition As Integer
 		Dim SlashPosition As Integer
         Dim Search As String = "\"
-        Dim X As Short
 		SlashPosition = InStr(1, FilePath, Search, CompareMethod.Text)
 		LastSlashPosition = SlashPosition
-        X = CShort(SlashPosition)
 		Do While SlashPosition > 0
 			SlashPosition = InStr(SlashPosition + 1, FilePath, Search, CompareMethod.Text)
 			If SlashPosition > 0 Then LastSlashPosition = SlashPosition

@@ -42,9 +42,9 @@ Partial Friend Class frmSubmit
 ' Each removal shifts later indexes down and shrinks Items, but the For bound is fixed when the
 ' loop starts, so the scan restarts from index 0 until no selected item is left.
 GO_AGAIN:
-        For i As Short = 0 To lvSubmit.Items.Count - 1 Step 1
-            If lvSubmit.Items(CInt(i)).Selected Then
-                lvSubmit.Items.Remove(lvSubmit.Items(CInt(i)))
+        For i As Short = 0 To lvSubmit.Items.Count - 1
+            If lvSubmit.Items(i).Selected Then
+                lvSubmit.Items.Remove(lvSubmit.Items(i))
                 ' The button stays disabled until a new selection in lstToSubmit enables it again.
                 cmdRemoveFromList.Enabled = False
                 GoTo GO_AGAIN
@@ -93,7 +93,7 @@ GO_AGAIN:
 
         ' Stops at the first selected item; with no items or no selection the button is disabled.
         For Count = 0 To lstToSubmit.Items.Count - 1
-            If lstToSubmit.GetSelected(CInt(Count)) = True Then
+            If lstToSubmit.GetSelected(Count) = True Then
                 bItemSelected = True
                 Exit For
             End If

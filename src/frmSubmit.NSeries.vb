@@ -13,21 +13,17 @@ Partial Friend Class frmSubmit
 	''' </summary>
 	Private Sub Process_NSeries()
 		Dim DatNam As String
-		Dim RetLen As String
         'UPGRADE_WARNING: Dim has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DDA1D92FDA3"'
 		Dim IniStr As String = New String(Chr(0), 255)
-		Dim Initlenstr As String
 		Dim FileExtension As String
 		' BannerCounter is Short, so the submit loop can index at most 32767 files.
 		Dim BannerCounter As Short
 		Dim InitLen As Integer
 		Dim ListCounter As Short
-		Dim temp As String
         'UPGRADE_WARNING: Dim has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DDA1D92FDA3"'
 		Dim DataFileName As String = New String(Chr(0), 128)
 		Dim PrinterStr As String
 		Dim Initstr As String = New String(Chr(0), 255)
-		Dim RetVal As Integer
 		Dim OutputCommand As String
 		Dim OutputString As String
         'UPGRADE_WARNING: Dim has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DDA1D92FDA3"'
@@ -57,8 +53,7 @@ Partial Friend Class frmSubmit
 		ListCounter = cbxPrinters.SelectedIndex
 		' if the user doesn't know what printer to submit to
 		If cbxPrinters.Items.Count = 0 Then
-            temp = myManager.GetString("str14121")
-            MsgBox(temp, MsgBoxStyle.Exclamation, myManager.GetString("str2733"))
+            MsgBox(myManager.GetString("str14121"), MsgBoxStyle.Exclamation, myManager.GetString("str2733"))
 		Else
 			' tell the user that they didn't select a file
 			If lvSubmit.Items.Count = 0 Then
@@ -152,7 +147,6 @@ Partial Friend Class frmSubmit
 								' followed by a PJL command. This switches the printer into PJL
 								' before any of the SET lines that follow.
 								PrintLine(1, OutputCommand)
-								OutputCommand = New String(Chr(0), 10)
 								' OutputCommand now holds only the Universal Exit Language escape.
 								' It is passed to SpoolJobandHeader further down, so it must keep
 								' this value until that call.
@@ -473,8 +467,6 @@ Partial Friend Class frmSubmit
 	''' </summary>
 	Private Sub cmdAddAll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAddAll.Click
 		Dim ListCounter As Integer
-		Dim FextensionStr As String
-		Dim lvLen As Long
 		Dim FileExtension As String
 		
 		' if there aren't selections tell the user to make them
@@ -670,8 +662,6 @@ NextFile:
 	''' </summary>
 	Private Sub cmdAddToList_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAddToList.Click
 		Dim ListCounter As Integer
-		Dim FextensionStr As String
-		Dim lvLen As Long
 		Dim FileExtension As String
 
         If ListView1.Items.Count = 0 Then

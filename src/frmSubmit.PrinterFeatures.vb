@@ -74,13 +74,10 @@ Partial Friend Class frmSubmit
 	'***************************************************
 	Sub GetFamily()
 		Dim DataFile As String
-		Dim Result As Integer
 		Dim sDataFile As String = New String(Chr(0), 255)
 		Dim ModelName As String
-		Dim family As Integer
 		Dim String1 As String = New String(Chr(0), 100)
 		Dim ModelFamily As Short
-		Dim PrinterNumber As Short
         Dim iret As Integer
 		Dim FamilySection As String = New String(Chr(0), 100)
 		
@@ -121,7 +118,7 @@ Partial Friend Class frmSubmit
 			'Get the printer family from datafile
             ModelFamily = GetPrivateProfileInt("FAMILY", FamilySection, 0, IniFileName)
 			'Set global variables
-            If ModelFamily = CDbl("1") Then
+            If ModelFamily = 1 Then
                 'This is a docucentre 
                 bDocCentre = True
                 bNSeries = False
@@ -129,13 +126,13 @@ Partial Friend Class frmSubmit
             Else
                 ' Only FAMILY values 0, 1 and 2 set the flags. Any other value leaves bDocCentre,
                 ' bNSeries and bXPIF as the previous printer left them.
-                If ModelFamily = CDbl("0") Then
+                If ModelFamily = 0 Then
                     'This is a N900 Series printer
                     bDocCentre = False
                     bNSeries = True
                     bXPIF = False
                 Else
-                    If ModelFamily = CDbl("2") Then
+                    If ModelFamily = 2 Then
                         'This is an XPIF  printer
                         bDocCentre = False
                         bNSeries = False
@@ -182,7 +179,6 @@ MsgError:
 		Dim Result As String
 		Dim PaperSource As String
 		Dim PaperType As String
-		Dim PunchValue As String
 		Dim SubSection As String
 		Dim sFileName As String
 		
@@ -305,7 +301,6 @@ MsgError:
 	
 	Private Sub AddCurrentFile(ByRef CurrentFile As String)
 		Dim newItm As System.Windows.Forms.ListViewItem
-		Dim extension As String
 		
 		' Case is ignored, so .PDF and .Tif match. The number is the image index in the list's
 		' image list: 2 for PDF, 1 for TIFF.
@@ -327,7 +322,6 @@ MsgError:
 	'Purpose: Checks the compression type of the file. If correct, a True value is returned
 	'Related:   FileDialogCanceled, DialogCloser
 	Private Function SupportedCompressType(ByRef FileName As String) As Boolean
-		Dim TIFFEncoding As Boolean
         Dim tiff As xTiffLib.cTiffFile
 		
         ' EnforceCompression is set by AutoConfigure only for models listed in the ini file. For
@@ -368,7 +362,6 @@ MsgError:
 	Private Function PdfFileInList() As Boolean
 		Dim FileType As String
 		Dim i As Short
-		Dim Text As String
 		
 		' While the form is initializing the answer is always False, whatever the list holds.
 		PdfFileInList = False
@@ -544,10 +537,6 @@ MsgError:
         Dim sFileName As String = New String(Chr(0), 256)
         Dim SelectedIndex As Integer
         Dim Label As String
-        Dim LongLabel As String
-        Dim ListFiles As Short
-        Dim Family As Short
-        Dim UserPass As String
         Dim iret As Integer
         Dim Result2 As String
         Dim CurEntry As Short = 1
@@ -893,7 +882,7 @@ MsgError:
 		
 		Dim n As String
 		Dim i As Short
-        Dim K As Integer, L As Integer, j As Integer
+        Dim K As Integer, j As Integer
 
         n = "\"
 		K = InStr(1, DataPath, n, Microsoft.VisualBasic.CompareMethod.Text)

@@ -183,9 +183,9 @@ Partial Friend Class frmSubmit
 			For Each printerobject In System.Drawing.Printing.PrinterSettings.InstalledPrinters
 				cbxPrinters.Items.Add(printerobject)
 			Next printerobject
-			printerId = CShort(GetSetting("Centreware Tiff Submission Tool", "Startup Values", "Printer", CStr(0)))
+			printerId = CShort(GetSetting("Centreware Tiff Submission Tool", "Startup Values", "Printer", "0"))
 		Else
-			cnt = CShort(GetSetting("Solvivo Tiff Submission Tool", "Startup Values", "PrinterAddressArrayCnt", CStr(0)))
+			cnt = CShort(GetSetting("Solvivo Tiff Submission Tool", "Startup Values", "PrinterAddressArrayCnt", "0"))
 			ReDim ipPrinters(cnt)
 			For num = 0 To cnt - 1
 				ipPrinters(num).printerAddress = GetSetting("Solvivo Tiff Submission Tool", "IP Printers", "PrinterAddress" & Str(num), "")
@@ -199,7 +199,7 @@ Partial Friend Class frmSubmit
 				End If
 				cbxPrinters.Items.Add(printerobject)
 			Next num
-			printerId = CShort(GetSetting("Centreware Tiff Submission Tool", "Startup Values", "IPPrinter", CStr(0)))
+			printerId = CShort(GetSetting("Centreware Tiff Submission Tool", "Startup Values", "IPPrinter", "0"))
 		End If
 
 		If cbxPrinters.Items.Count = 0 Then
