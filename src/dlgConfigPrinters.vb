@@ -105,10 +105,10 @@ Friend Class dlgConfigPrinters
                 ipPrinters(num).printerFamilyIndex = CShort(GetSetting("Solvivo Tiff Submission Tool", "IP Printers", "PrinterFamilyIndex" & Str(num), ""))
                 ' create printer object
                 If CDbl(ipPrinters(num).printMode) = 0 Then
-                    ' RAW mode
+                    ' LPR mode (with queue)
                     printerobject = ipPrinters(num).printerAddress & " " & frmSubmit.DefInstance.myManager.GetString("str15013") & " " & ipPrinters(num).printerPort & " " & frmSubmit.DefInstance.myManager.GetString("str15014") & " " & ipPrinters(num).printerQueue
                 Else
-                    'Ipt mode
+                    ' RAW mode
                     printerobject = ipPrinters(num).printerAddress & " " & frmSubmit.DefInstance.myManager.GetString("str15013") & " " & ipPrinters(num).printerPort
                 End If
                 ' add printer object to the ipprinter list
@@ -153,10 +153,10 @@ Friend Class dlgConfigPrinters
 				ipPrinters(cnt).printerFamilyIndex = ipPrinterFamilyIndex
 				' create printer object
 				If CDbl(ipPrinters(cnt).printMode) = 0 Then
-					' RAW mode
+					' LPR mode (with queue)
 					printerobject = ipPrinterAddress & " " & frmSubmit.DefInstance.myManager.GetString("str15013") & " " & ipPrinterPort & " " & frmSubmit.DefInstance.myManager.GetString("str15014") & " " & ipPrinterQueue
 				Else
-					'Ipt mode
+					' RAW mode
 					printerobject = ipPrinterAddress & " " & frmSubmit.DefInstance.myManager.GetString("str15013") & " " & ipPrinterPort
 				End If
 				' add printer object to the ipprinter list
@@ -175,40 +175,40 @@ Friend Class dlgConfigPrinters
 		' set edit mode = true
         ipPrinterEditMode = True
 		' get selected index
-		Dim selName As Short
+		Dim selIndex As Short
 		' List rows and array slots share one index because both are filled in the same order.
 		' Edit and Remove are enabled only while a row is selected, so SelectedIndex is not -1
 		' here.
-		selName = lstPrinters.SelectedIndex
+		selIndex = lstPrinters.SelectedIndex
 		' preset the text boxes
-		ipPrinterAddress = ipPrinters(selName).printerAddress
-		ipPrinterPort = ipPrinters(selName).printerPort
-		ipPrinterQueue = ipPrinters(selName).printerQueue
-		ipPrinterPrintMode = CShort(ipPrinters(selName).printMode)
-		ipPrinterFamily = ipPrinters(selName).printerFamily
-		ipPrinterFamilyIndex = ipPrinters(selName).printerFamilyIndex
+		ipPrinterAddress = ipPrinters(selIndex).printerAddress
+		ipPrinterPort = ipPrinters(selIndex).printerPort
+		ipPrinterQueue = ipPrinters(selIndex).printerQueue
+		ipPrinterPrintMode = CShort(ipPrinters(selIndex).printMode)
+		ipPrinterFamily = ipPrinters(selIndex).printerFamily
+		ipPrinterFamilyIndex = ipPrinters(selIndex).printerFamilyIndex
 		'show the "add IP Printer" dialog for modification and wait until it has terminated
 		frmAddIPPrinter.DefInstance.ShowDialog(Me)
 		' check if a printer shall be added or modified
 		If ipPrinterAddPrinter = True Then
 			' modify printer
-			ipPrinters(selName).printerAddress = ipPrinterAddress
-			ipPrinters(selName).printerPort = ipPrinterPort
-			ipPrinters(selName).printerQueue = ipPrinterQueue
-			ipPrinters(selName).printMode = CStr(ipPrinterPrintMode)
-			ipPrinters(selName).printerFamily = ipPrinterFamily
-			ipPrinters(selName).printerFamilyIndex = ipPrinterFamilyIndex
+			ipPrinters(selIndex).printerAddress = ipPrinterAddress
+			ipPrinters(selIndex).printerPort = ipPrinterPort
+			ipPrinters(selIndex).printerQueue = ipPrinterQueue
+			ipPrinters(selIndex).printMode = CStr(ipPrinterPrintMode)
+			ipPrinters(selIndex).printerFamily = ipPrinterFamily
+			ipPrinters(selIndex).printerFamilyIndex = ipPrinterFamilyIndex
 			' create printer object 
 			If ipPrinterPrintMode = 0 Then
-				' RAW mode
+				' LPR mode (with queue)
 				printerobject = ipPrinterAddress & " " & frmSubmit.DefInstance.myManager.GetString("str15013") & " " & ipPrinterPort & " " & frmSubmit.DefInstance.myManager.GetString("str15014") & " " & ipPrinterQueue
 			Else
-				'Ipt mode
+				' RAW mode
 				printerobject = ipPrinterAddress & " " & frmSubmit.DefInstance.myManager.GetString("str15013") & " " & ipPrinterPort
 			End If
 			' modify printer object 
-			lstPrinters.Items.RemoveAt(selName)
-			lstPrinters.Items.Insert(selName, printerobject)
+			lstPrinters.Items.RemoveAt(selIndex)
+			lstPrinters.Items.Insert(selIndex, printerobject)
 			lstPrinters.Refresh()
 		End If
 		cmdEdit.Enabled = False
@@ -218,11 +218,11 @@ Friend Class dlgConfigPrinters
 	End Sub
 	
 	Private Sub cmdRemove_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRemove.Click
-		Dim selName As Short
+		Dim selIndex As Short
 		Dim checkreg As String
 		' remove the item from the list
-        selName = lstPrinters.SelectedIndex
-		lstPrinters.Items.RemoveAt(selName)
+        selIndex = lstPrinters.SelectedIndex
+		lstPrinters.Items.RemoveAt(selIndex)
 		' also delete registry entries
         'First get the number of ipprinters
 		cnt = CShort(GetSetting("Solvivo Tiff Submission Tool", "Startup Values", "PrinterAddressArrayCnt", "0"))
@@ -242,7 +242,7 @@ Friend Class dlgConfigPrinters
             Dim num As Short
             For num = 0 To cnt
                 ' only copy if not the same as the selected name
-                If num <> selName Then
+                If num <> selIndex Then
                     tmpipPrinters(cnt2).printerAddress = ipPrinters(num).printerAddress
                     tmpipPrinters(cnt2).printerFamily = ipPrinters(num).printerFamily
                     tmpipPrinters(cnt2).printerFamilyIndex = ipPrinters(num).printerFamilyIndex

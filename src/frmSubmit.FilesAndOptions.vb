@@ -58,25 +58,23 @@ Partial Friend Class frmSubmit
 	''' </summary>
 	Private Sub FillListViewBox()
 		Dim X As Short
-		Dim bAtRoot As Boolean
+		Dim bBelowRoot As Boolean
 		Dim I As Integer
 		Dim FileSize As Integer
 		Dim LItem As System.Windows.Forms.ListViewItem
 		Dim X1 As Short
 		Dim Y As Short
 		Dim Z As Short
-		Dim iCompares As Integer
-		Dim iSwaps As Integer
 		Dim sFileName As String
 		Dim swaptiff As String
 		Dim iFile As String
 		Dim bSwaptiff As Boolean
-		Dim Swap As String
+		Dim FolderName As String
 		Dim iFilesCount As Short
 		Dim files() As String
 		Dim TiffObject As xTiffLib.cTiffFile
 		Dim TiffInfo As String
-		Dim ENCRYPT As String
+		Dim CompressionId As String
 		Dim Compress As Integer
 		Dim SystemPath As String
 		
@@ -89,7 +87,7 @@ Partial Friend Class frmSubmit
 		
 		ListView1.Items.Clear()
 		ListView1.View = System.Windows.Forms.View.Details
-		bAtRoot = False
+		bBelowRoot = False
         ListView1.LabelEdit = False
 
 
@@ -108,13 +106,12 @@ Partial Friend Class frmSubmit
             If I = 0 Then
                 ListView1.Items.Add(sFileName, 0)
             Else
-                bAtRoot = True
+                bBelowRoot = True
                 I = FindFileName(sFileName)
-                Swap = Microsoft.VisualBasic.Right(sFileName, Len(sFileName) - I)
-                ListView1.Items.Add(Swap, 0)
+                FolderName = Microsoft.VisualBasic.Right(sFileName, Len(sFileName) - I)
+                ListView1.Items.Add(FolderName, 0)
             End If
         Next X
-        swaptiff = Dir1.Path
 
         ' SystemPath must end in a backslash so Dir lists the folder's contents.
         If Microsoft.VisualBasic.Right(Dir1.Path, 1) = "\" Then
@@ -154,14 +151,11 @@ Partial Friend Class frmSubmit
             bSwaptiff = False
 
             For Z = 0 To X1 - 1
-                iCompares = iCompares + 1
-
                 If StrComp(files(Z), files(Z + 1)) > 0 Then
                     swaptiff = files(Z)
                     files(Z) = files(Z + 1)
                     files(Z + 1) = swaptiff
                     bSwaptiff = True
-                    iSwaps = iSwaps + 1
                 End If
 
             Next Z
@@ -217,27 +211,27 @@ Partial Friend Class frmSubmit
 				' Each known compression code maps to a resource string id. Any other value,
 				' including 0, falls through to str14147.
 				If Compress = 1 Then
-					ENCRYPT = "str14141"
+					CompressionId = "str14141"
 				Else
 					If Compress = 2 Then
-						ENCRYPT = "str14148"
+						CompressionId = "str14148"
 					Else
 						If Compress = 3 Then
-							ENCRYPT = "str14142"
+							CompressionId = "str14142"
 						Else
 							If Compress = 4 Then
-								ENCRYPT = "str14143"
+								CompressionId = "str14143"
 							Else
 								If Compress = 5 Then
-									ENCRYPT = "str14145"
+									CompressionId = "str14145"
 								Else
 									If Compress = 6 Then
-										ENCRYPT = "str14146"
+										CompressionId = "str14146"
 									Else
 										If Compress = 32773 Then
-											ENCRYPT = "str14144"
+											CompressionId = "str14144"
 										Else
-											ENCRYPT = "str14147"
+											CompressionId = "str14147"
 										End If
 									End If
 								End If
@@ -249,7 +243,7 @@ Partial Friend Class frmSubmit
 				
 				TiffInfo = ""
 				'UPGRADE_WARNING: Couldn't resolve default property of object myManager.GetString(). Click for more: 'ms-help://MS.VSCC.V90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-				TiffInfo = myManager.GetString(ENCRYPT)
+				TiffInfo = myManager.GetString(CompressionId)
 				' The compression column is only filled when the resource lookup returns text.
 				If TiffInfo <> "" Then
 					LItem.SubItems.Add(TiffInfo)
@@ -272,9 +266,9 @@ Partial Friend Class frmSubmit
 			ListView1.Items.AddRange(New System.Windows.Forms.ListViewItem() {LItem})
 		Next X
 		If Dir1.DirListCount = 0 And VB.Len(Dir1.Path) > 3 Then
-			bAtRoot = True
+			bBelowRoot = True
 		End If
-		cmdUpDir.Enabled = bAtRoot
+		cmdUpDir.Enabled = bBelowRoot
 		lbldirectory.Text = Dir1.Path
 		' Keeps the drive list showing the drive of the current folder.
 		Drive1.Drive = Dir1.Path

@@ -16,10 +16,10 @@ Partial Friend Class frmSubmit
         'UPGRADE_WARNING: Dim has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DDA1D92FDA3"'
 		Dim IniStr As String = New String(Chr(0), 255)
 		Dim FileExtension As String
-		' BannerCounter is Short, so the submit loop can index at most 32767 files.
-		Dim BannerCounter As Short
+		' FileCounter is Short, so the submit loop can index at most 32767 files.
+		Dim FileCounter As Short
 		Dim InitLen As Integer
-		Dim ListCounter As Short
+		Dim PrinterIndex As Short
         'UPGRADE_WARNING: Dim has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DDA1D92FDA3"'
 		Dim DataFileName As String = New String(Chr(0), 128)
 		Dim PrinterStr As String
@@ -32,7 +32,7 @@ Partial Friend Class frmSubmit
 		' 255 characters, and the return value gives the used length.
 		Dim PaperTemp As String = New String(Chr(0), 255)
 		Dim OutputConstant As String
-		Dim PapaerSizeStr As String
+		Dim PaperSizeStr As String
         'UPGRADE_WARNING: Dim has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DDA1D92FDA3"'
 		Dim PaperString As String = New String(Chr(0), 255)
 		Dim rc As Boolean
@@ -46,11 +46,11 @@ Partial Friend Class frmSubmit
 		
 		Allocated_String_Length = 128
 		
-		BannerCounter = 0
+		FileCounter = 0
 		
 		' This one index is used with either the installed-printer list or ipPrinters. The combo
 		' box order must match whichever source is active.
-		ListCounter = cbxPrinters.SelectedIndex
+		PrinterIndex = cbxPrinters.SelectedIndex
 		' if the user doesn't know what printer to submit to
 		If cbxPrinters.Items.Count = 0 Then
             MsgBox(myManager.GetString("str14121"), MsgBoxStyle.Exclamation, myManager.GetString("str2733"))
@@ -80,18 +80,18 @@ Partial Friend Class frmSubmit
 				
 				' use the appropriate printer depending on the spooler settings
                 If UseSystemSpooler = True Then
-                    PrinterStr = System.Drawing.Printing.PrinterSettings.InstalledPrinters.Item(ListCounter)
+                    PrinterStr = System.Drawing.Printing.PrinterSettings.InstalledPrinters.Item(PrinterIndex)
                 Else
                     ' Address, port and queue are packed into one string, separated by NUL
                     ' characters. None of the three parts may contain a NUL.
-                    PrinterStr = ipPrinters(ListCounter).printerAddress & Chr(0) & ipPrinters(ListCounter).printerPort & Chr(0) & ipPrinters(ListCounter).printerQueue
+                    PrinterStr = ipPrinters(PrinterIndex).printerAddress & Chr(0) & ipPrinters(PrinterIndex).printerPort & Chr(0) & ipPrinters(PrinterIndex).printerQueue
                 End If
 				
 				' loop until you reach the end of tall of the selected files
-                For BannerCounter = 0 To lvSubmit.Items.Count - 1
+                For FileCounter = 0 To lvSubmit.Items.Count - 1
                     ' Files with other extensions are not sent. They are still removed by the
                     ' Clear after the loop.
-                    FileExtension = LCase(GetExtension(lvSubmit.Items.Item(BannerCounter).Text))
+                    FileExtension = LCase(GetExtension(lvSubmit.Items.Item(FileCounter).Text))
 					
 					Select Case FileExtension
                         'UPGRADE_WARNING: Couldn't resolve default property of object lvsubmit.ListItems().Key. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"'
@@ -127,7 +127,7 @@ Partial Friend Class frmSubmit
                                 End If
 								
                                 'UPGRADE_WARNING: Couldn't resolve default property of object frmSubmit.lvsubmit.ListItems().tag. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"'
-                                rc = Module1.SpoolJob(PrinterStr, lvSubmit.Items.Item(BannerCounter).Text, Str(printMethod))
+                                rc = Module1.SpoolJob(PrinterStr, lvSubmit.Items.Item(FileCounter).Text, Str(printMethod))
 								' enable the Command1 button 
                                 'UPGRADE_WARNING: Couldn't resolve default property of object cmdSubmit.Enabled. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"'
                                 cmdSubmit.Enabled = True
@@ -242,7 +242,7 @@ Partial Friend Class frmSubmit
                                 End Select
 
                                 ' Get the printer information
-                                PapaerSizeStr = Str(cbxPaperSize.SelectedIndex)
+                                PaperSizeStr = Str(cbxPaperSize.SelectedIndex)
 
                                 ' the selected model, for spooler and IP printers alike
                                 DatNam = model
@@ -255,13 +255,13 @@ Partial Friend Class frmSubmit
 
                                 ' get the constant
                                 PaperTemp = New String(Chr(0), 255)
-                                InitLen = GetPrivateProfileString(PaperCommand, PapaerSizeStr, "", PaperTemp, Len(PaperTemp), IniFileName)
+                                InitLen = GetPrivateProfileString(PaperCommand, PaperSizeStr, "", PaperTemp, Len(PaperTemp), IniFileName)
                                 ' Trim to the copied length, as for the output bin. A missing key
                                 ' gives an empty string here.
                                 PaperTemp = VB.Left(PaperTemp, InitLen)
 
                                 ' write the paper size information
-                                If CDbl(PapaerSizeStr) > 0 Then
+                                If CDbl(PaperSizeStr) > 0 Then
                                     PrintLine(1, "@PJL SET PAPER =  " & PaperTemp)
                                 End If
 
@@ -277,7 +277,7 @@ Partial Friend Class frmSubmit
 								
 								' write out the job name
                                 'UPGRADE_WARNING: Couldn't resolve default property of object frmSubmit.lvsubmit.ListItems().Text. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"'
-                                PrintLine(1, "@PJL JOB NAME = " & Chr(34) & lvSubmit.Items.Item(BannerCounter).Text & Chr(34))
+                                PrintLine(1, "@PJL JOB NAME = " & Chr(34) & lvSubmit.Items.Item(FileCounter).Text & Chr(34))
 								
 								' Tag the end of the XRX header
 								PrintLine(1, "@PJL COMMENT XRXend")
@@ -323,14 +323,14 @@ Partial Friend Class frmSubmit
 								
 								' print the header and the file to the selected printer
                                 'UPGRADE_WARNING: Couldn't resolve default property of object frmSubmit.lvsubmit.ListItems().Text. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"'
-                                rc = Module1.SpoolJobandHeader(PrinterStr, lvSubmit.Items.Item(BannerCounter).Text, TempFileName, OutputCommand, Str(printMethod))
+                                rc = Module1.SpoolJobandHeader(PrinterStr, lvSubmit.Items.Item(FileCounter).Text, TempFileName, OutputCommand, Str(printMethod))
 
                                 ' kill the temporary file
                                 Kill(TempFileName)
                                 End If
                         End Select
 					
-                Next BannerCounter
+                Next FileCounter
                 ' remove all of the items submitted
                 lvSubmit.Items.Clear()
                 ' enable the Command1 button

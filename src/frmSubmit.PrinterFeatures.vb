@@ -170,7 +170,7 @@ MsgError:
 	
 	
 	Sub FillPaperSummary()
-		Const lApplicatoinName As String = "Supported Printers"
+		Const lApplicationName As String = "Supported Printers"
 		
         Dim retval As Integer
         Dim iRet As Integer
@@ -191,7 +191,7 @@ MsgError:
 		
 		' sFileName receives this model's section name, and every later lookup here reads keys
 		' from that section.
-		iRet = GetPrivateProfileString(lApplicatoinName, model, "", sFileName, Len(sFileName), IniFileName)
+		iRet = GetPrivateProfileString(lApplicationName, model, "", sFileName, Len(sFileName), IniFileName)
 		
 		'if SelectedIndex(List1) = 0 then that means "No setting"
 		If iPaperSize = 0 Then
