@@ -122,7 +122,6 @@ Friend Class frmSelectPaper
 		
 		strBuffer = New String(Chr(0), 256)
 		strSec = New String(Chr(0), 256)
-		rtn = Len(strBuffer) 'Update length of return buffer
 		'String to return value
 		rtn = GetPrivateProfileString("Supported Printers", model, "", strBuffer, Len(strBuffer), IniFileName)
 		' Index 0 in every combo except the tray list is the str14117 entry added first in Load,
@@ -137,7 +136,6 @@ Friend Class frmSelectPaper
 			' Str puts a leading space before non-negative numbers, e.g. Str(3) is " 3". Load
 			' builds its keys the same way, so both places must change together.
 			strKey = Str(tmpSize)
-			[Default] = "0"
 			Value = GetPrivateProfileInt(strSec, strKey, 14117, IniFileName) 'If key is not found, 14117 is returned.
 			
 			' The INI value is a string table id, e.g. a value of 5000 gives the key "str5000". A
@@ -157,7 +155,6 @@ Friend Class frmSelectPaper
 				'String to return value
 				rtn = GetPrivateProfileString(strBuffer, strKey, [Default], strSec, Len(strSec), IniFileName)
 				strKey = Str(tmpColor)
-				[Default] = "0"
 				
 				Value = GetPrivateProfileInt(strSec, strKey, 14117, IniFileName) 'If key is not found, 14117 is returned.
 				
@@ -174,7 +171,6 @@ Friend Class frmSelectPaper
 				'String to return value
 				rtn = GetPrivateProfileString(strBuffer, strKey, [Default], strSec, Len(strSec), IniFileName)
 				strKey = Str(tmpType)
-				[Default] = "0"
 				Value = GetPrivateProfileInt(strSec, strKey, 14117, IniFileName) 'If key is not found, 14117 is returned.
 				strType = frmSubmit.DefInstance.myManager.GetString("str" & Value)
 			End If
@@ -207,7 +203,6 @@ Friend Class frmSelectPaper
 		strBuffer = New String(Chr(0), 256)
 		strSec = New String(Chr(0), 256)
 		'String to return value
-        rtn = Len(strBuffer) 'Update length of return buffer
 		
 		
 		' The tmp values follow the combos, so the summary can change before OK commits anything.
