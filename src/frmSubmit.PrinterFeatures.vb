@@ -176,36 +176,36 @@ MsgError:
         Dim iRet As Integer
 		Dim PaperSize As String
 		Dim PaperColor As String
-		Dim Result As String
+		Dim KeyName As String
 		Dim PaperSource As String
 		Dim PaperType As String
 		Dim SubSection As String
-		Dim sFileName As String
+		Dim ModelSection As String
 		
 		
 		'make buffer for section name
-        sFileName = New String(Chr(0), 256)
+        ModelSection = New String(Chr(0), 256)
 		
 		'get actual name of section, we will search with key = strLength
         SubSection = New String(Chr(0), 256)
 		
-		' sFileName receives this model's section name, and every later lookup here reads keys
+		' ModelSection receives this model's section name, and every later lookup here reads keys
 		' from that section.
-		iRet = GetPrivateProfileString(lApplicationName, model, "", sFileName, Len(sFileName), IniFileName)
+		iRet = GetPrivateProfileString(lApplicationName, model, "", ModelSection, Len(ModelSection), IniFileName)
 		
 		'if SelectedIndex(List1) = 0 then that means "No setting"
 		If iPaperSize = 0 Then
 			'User didn't selected the entry
 			PaperSize = myManager.GetString("str14117")
 		Else
-			Result = "PaperSizeSection"
-			retval = GetPrivateProfileString(sFileName, Result, "", SubSection, Len(SubSection), IniFileName) 'get gen section name
+			KeyName = "PaperSizeSection"
+			retval = GetPrivateProfileString(ModelSection, KeyName, "", SubSection, Len(SubSection), IniFileName) 'get gen section name
 			' Str puts a leading space before a positive number, so Str(3) is " 3". AutoConfigure
 			' builds its keys the same way.
-			Result = Str(iPaperSize)
+			KeyName = Str(iPaperSize)
 			' A missing key falls back to resource 14117, the same string shown when nothing is
 			' selected.
-			retval = GetPrivateProfileInt(SubSection, Result, 14117, IniFileName) 'get index of selected entry
+			retval = GetPrivateProfileInt(SubSection, KeyName, 14117, IniFileName) 'get index of selected entry
 			PaperSize = myManager.GetString("str" & retval) 'get the name of the selected entry
 		End If
 		'if SelectedIndex(List2) = 0 then that means "No setting"
@@ -215,10 +215,10 @@ MsgError:
 				PaperColor = myManager.GetString("str14117")
 			Else
 				SubSection = New String(Chr(0), 256)
-				Result = "COLORS"
-				retval = GetPrivateProfileString(sFileName, Result, "", SubSection, Len(SubSection), IniFileName) 'get gen section name
-				Result = Str(iPaperColor)
-				retval = GetPrivateProfileInt(SubSection, Result, 14117, IniFileName) 'get index of selected entry
+				KeyName = "COLORS"
+				retval = GetPrivateProfileString(ModelSection, KeyName, "", SubSection, Len(SubSection), IniFileName) 'get gen section name
+				KeyName = Str(iPaperColor)
+				retval = GetPrivateProfileInt(SubSection, KeyName, 14117, IniFileName) 'get index of selected entry
 				PaperColor = myManager.GetString("str" & retval) 'get the name of the selected entry
 			End If
 			
@@ -226,10 +226,10 @@ MsgError:
 				PaperType = myManager.GetString("str14117")
 			Else
 				SubSection = New String(Chr(0), 256)
-				Result = "TYPES"
-				retval = GetPrivateProfileString(sFileName, Result, "", SubSection, Len(SubSection), IniFileName) 'get gen section name
-				Result = Str(iPaperType)
-				retval = GetPrivateProfileInt(SubSection, Result, 14117, IniFileName) 'get index of selected entry
+				KeyName = "TYPES"
+				retval = GetPrivateProfileString(ModelSection, KeyName, "", SubSection, Len(SubSection), IniFileName) 'get gen section name
+				KeyName = Str(iPaperType)
+				retval = GetPrivateProfileInt(SubSection, KeyName, 14117, IniFileName) 'get index of selected entry
 				PaperType = myManager.GetString("str" & retval) 'get the name of the selected entry
 			End If
 			
@@ -240,13 +240,13 @@ MsgError:
 		Else 'This is the old way
 			
 			PaperSource = New String(Chr(0), 256)
-			Result = "TRAYS"
-			retval = GetPrivateProfileString(sFileName, Result, "", SubSection, Len(SubSection), IniFileName) 'get gen section name
+			KeyName = "TRAYS"
+			retval = GetPrivateProfileString(ModelSection, KeyName, "", SubSection, Len(SubSection), IniFileName) 'get gen section name
 			
 			' The tray key is one above the stored index, so iPaperTray 2 reads key " 3". A
 			' missing key falls back to resource 2300.
-			Result = Str(iPaperTray + 1)
-			retval = GetPrivateProfileInt(SubSection, Result, 2300, IniFileName) 'get index of selected entry
+			KeyName = Str(iPaperTray + 1)
+			retval = GetPrivateProfileInt(SubSection, KeyName, 2300, IniFileName) 'get index of selected entry
 			
 			PaperSource = myManager.GetString("str" & retval) 'get the name of the selected entry
 			lblPaperSummary.Text = myManager.GetString("str4143") & " " & PaperSize & _
@@ -532,13 +532,13 @@ MsgError:
         Dim i As Short
         Dim K As Short
         Dim Result As Short
-        Dim Result3 As Short
+        Dim KeyValue As Short
         Dim SubSection As String = New String(Chr(0), 256)
-        Dim sFileName As String = New String(Chr(0), 256)
+        Dim ModelSection As String = New String(Chr(0), 256)
         Dim SelectedIndex As Integer
         Dim Label As String
         Dim iret As Integer
-        Dim Result2 As String
+        Dim KeyName As String
         Dim CurEntry As Short = 1
         Dim OutBin As Integer
 
@@ -577,18 +577,18 @@ MsgError:
         End If
 
         'Add Paper TYPE
-        Result2 = "Supported Printers"
-        iret = GetPrivateProfileString(Result2, DataFile, "", sFileName, Len(sFileName), IniFileName)
+        KeyName = "Supported Printers"
+        iret = GetPrivateProfileString(KeyName, DataFile, "", ModelSection, Len(ModelSection), IniFileName)
 
         cbxPaperSize.Items.Clear()
         cbxPaperSize.Items.Add(myManager.GetString("str14117")) ' Not Specified
         'This section of the model's ini file determines if this model supports
         'staple options. If so, the number of staple types is 2 or more.
-        Result2 = "SupportsStaple"
-        Result3 = GetPrivateProfileInt(sFileName, Result2, 0, IniFileName)
+        KeyName = "SupportsStaple"
+        KeyValue = GetPrivateProfileInt(ModelSection, KeyName, 0, IniFileName)
 
         cbxStaple.Items.Clear()
-        If Result3 = 0 Then
+        If KeyValue = 0 Then
             cbxStaple.Items.Add(myManager.GetString("str14117")) 'Not supported 
             picStaple.Enabled = False
             If cbxStaple.Items.Count > 0 Then
@@ -596,24 +596,24 @@ MsgError:
             End If
             cbxStaple.Enabled = False
         Else
-            Result2 = "StapleOptions"
-            Result3 = GetPrivateProfileString(sFileName, Result2, "", SubSection, Len(SubSection), IniFileName) 'get stapleoptions section name
+            KeyName = "StapleOptions"
+            KeyValue = GetPrivateProfileString(ModelSection, KeyName, "", SubSection, Len(SubSection), IniFileName) 'get stapleoptions section name
             'Fills drop down list with staple types.
             CurEntry = 1
             ' Each pass adds entry N and then peeks at key N+1. The loop ends at the first key
             ' that is missing or 0, so staple keys must be numbered 1, 2, 3 without gaps. With
             ' keys 1 to 3, three entries are added and key 4 ends it. If StapleOptions is missing,
-            ' Result3 starts at 0 and nothing is added.
-            Do While Result3 <> 0
+            ' KeyValue starts at 0 and nothing is added.
+            Do While KeyValue <> 0
                 Label = ""
-                Result2 = Str(CurEntry)
-                Result3 = GetPrivateProfileInt(SubSection, Result2, 0, IniFileName)
-                Label = myManager.GetString("str" & Result3) 'get actual staple option name
+                KeyName = Str(CurEntry)
+                KeyValue = GetPrivateProfileInt(SubSection, KeyName, 0, IniFileName)
+                Label = myManager.GetString("str" & KeyValue) 'get actual staple option name
                 If Label <> "" Then
                     cbxStaple.Items.Add(Label)
                 End If
-                Result2 = Str(CurEntry + 1)
-                Result3 = GetPrivateProfileInt(SubSection, Result2, 0, IniFileName)
+                KeyName = Str(CurEntry + 1)
+                KeyValue = GetPrivateProfileInt(SubSection, KeyName, 0, IniFileName)
                 CurEntry = CurEntry + 1
             Loop
             picStaple.Enabled = True
@@ -624,9 +624,9 @@ MsgError:
         End If
 
         'Checks to see if the printer can punch holes in the document.
-        Result2 = "SupportsPunch"
-        Result3 = GetPrivateProfileInt(sFileName, Result2, 0, IniFileName)
-        If Result3 = 0 Then
+        KeyName = "SupportsPunch"
+        KeyValue = GetPrivateProfileInt(ModelSection, KeyName, 0, IniFileName)
+        If KeyValue = 0 Then
             chkPunching.Enabled = False
             gbxPunching.Enabled = False
             picPunch.Enabled = False
@@ -652,29 +652,29 @@ MsgError:
         End If
 
         'Check if passwords of this printer can be longer (up to 10 digits)
-        Result2 = "SupportsLongPassword"
-        Result3 = GetPrivateProfileInt(sFileName, Result2, 0, IniFileName)
+        KeyName = "SupportsLongPassword"
+        KeyValue = GetPrivateProfileInt(ModelSection, KeyName, 0, IniFileName)
         ' Only the value 1 turns on this flag and the two below. 0, 2 or a missing key count as
         ' off.
-        If Result3 = 1 Then
+        If KeyValue = 1 Then
             supportsLongPassword = True
         Else
             supportsLongPassword = False
         End If
 
         'Check if printer supports advanced features
-        Result2 = "SupportsAdvancedFeatures"
-        Result3 = GetPrivateProfileInt(sFileName, Result2, 0, IniFileName)
-        If Result3 = 1 Then
+        KeyName = "SupportsAdvancedFeatures"
+        KeyValue = GetPrivateProfileInt(ModelSection, KeyName, 0, IniFileName)
+        If KeyValue = 1 Then
             supportsAdvFeatures = True
         Else
             supportsAdvFeatures = False
         End If
 
         'Check if it should wrap up pdf files with pjl lang.
-        Result2 = "WrapPDFWithPJL"
-        Result3 = GetPrivateProfileInt(sFileName, Result2, 0, IniFileName)
-        If Result3 = 1 Then
+        KeyName = "WrapPDFWithPJL"
+        KeyValue = GetPrivateProfileInt(ModelSection, KeyName, 0, IniFileName)
+        If KeyValue = 1 Then
             wrapPDFWithPJL = True
         Else
             wrapPDFWithPJL = False
@@ -682,11 +682,11 @@ MsgError:
 
         'This code will display the PCL Driver settings for Docucentre 3030.
         'This currently has not been implemented.  thursday may 28, 2000
-        Result2 = "SupportsJobType"
-        Result3 = GetPrivateProfileInt(sFileName, Result2, 0, IniFileName)
+        KeyName = "SupportsJobType"
+        KeyValue = GetPrivateProfileInt(ModelSection, KeyName, 0, IniFileName)
         ' The current selection replaces the SupportsJobType value so it survives the Clear below.
         ' The list always holds three fixed entries, so a kept or stored index must be 0 to 2.
-        Result3 = cbxJobType.SelectedIndex
+        KeyValue = cbxJobType.SelectedIndex
         cbxJobType.Items.Clear()
         cbxJobType.Items.Add(myManager.GetString("str4101"))
         cbxJobType.Items.Add(myManager.GetString("str4102"))
@@ -695,25 +695,25 @@ MsgError:
             ' On initial setup the stored job type is used instead, and a negative registry value
             ' falls back to 0. Registry key names ignore case, so "CentreWare" here reaches the
             ' same key as "Centreware" above.
-            Result3 = CShort(GetSetting("CentreWare Tiff Submission Tool", "Startup Values", "JobType", 0))
-            If Result3 < 0 Then 'if corrupted registry data is found, then set jobtype = "Not Specified"
+            KeyValue = CShort(GetSetting("CentreWare Tiff Submission Tool", "Startup Values", "JobType", 0))
+            If KeyValue < 0 Then 'if corrupted registry data is found, then set jobtype = "Not Specified"
                 If cbxJobType.Items.Count > 0 Then
                     cbxJobType.SelectedIndex = 0
                 End If
             Else
                 If cbxJobType.Items.Count > 0 Then
-                    cbxJobType.SelectedIndex = Result3
+                    cbxJobType.SelectedIndex = KeyValue
                 End If
             End If
         Else
             If cbxJobType.Items.Count > 0 Then
-                cbxJobType.SelectedIndex = Result3
+                cbxJobType.SelectedIndex = KeyValue
             End If
         End If
 
         'Add Paper Tray
-        Result2 = "SupportsTrays"
-        Result3 = GetPrivateProfileInt(sFileName, Result2, 0, IniFileName)
+        KeyName = "SupportsTrays"
+        KeyValue = GetPrivateProfileInt(ModelSection, KeyName, 0, IniFileName)
         ' Support depends only on the model having a section under Supported Printers (iret read
         ' earlier), not on the SupportsTrays value.
         If iret > 0 Then 'found ini file, check number of trays
@@ -738,9 +738,9 @@ MsgError:
             Exit Sub
         End If
 
-        Result2 = "SupportsAccounting"
-        Result3 = GetPrivateProfileInt(sFileName, Result2, 0, IniFileName)
-        If Result3 = 1 Then
+        KeyName = "SupportsAccounting"
+        KeyValue = GetPrivateProfileInt(ModelSection, KeyName, 0, IniFileName)
+        If KeyValue = 1 Then
             Enable_Acct()
             lblNote.Enabled = True
             chkUseAccounting.Enabled = True
@@ -761,11 +761,11 @@ MsgError:
 
         'Check the ini file to see if this printer supports duplex
 
-        Result2 = "SupportsDuplex"
-        Result3 = GetPrivateProfileInt(sFileName, Result2, 0, IniFileName)
+        KeyName = "SupportsDuplex"
+        KeyValue = GetPrivateProfileInt(ModelSection, KeyName, 0, IniFileName)
         ' A value of 1 gives four duplex entries, 2 gives the same without str4155, and any other
         ' value gives only the not-specified entry. Every branch selects index 0.
-        If Result3 = 1 Then
+        If KeyValue = 1 Then
             SelectedIndex = cbxDuplex.SelectedIndex
             cbxDuplex.Items.Clear()
             cbxDuplex.Items.Add(myManager.GetString("str14117"))
@@ -780,7 +780,7 @@ MsgError:
             picDuplex.Enabled = True
             SupportsDuplex = True
 
-        ElseIf Result3 = 2 Then
+        ElseIf KeyValue = 2 Then
             SelectedIndex = cbxDuplex.SelectedIndex
             cbxDuplex.Items.Clear()
             cbxDuplex.Items.Add(myManager.GetString("str14117"))
@@ -809,21 +809,21 @@ MsgError:
         '**************************************************************************************************************
 
         'get actual name of section, we will search with key = strLength
-        Result2 = "PaperSizeSection"
-        Result = GetPrivateProfileString(sFileName, Result2, "", SubSection, Len(SubSection), IniFileName) 'get gen section name
+        KeyName = "PaperSizeSection"
+        Result = GetPrivateProfileString(ModelSection, KeyName, "", SubSection, Len(SubSection), IniFileName) 'get gen section name
         'Get total number
-        Result2 = "NumPaperSizes"
+        KeyName = "NumPaperSizes"
         ' NumPaperSizes defaults to 1, so a model without it still reads key 1.
-        Result = GetPrivateProfileInt(sFileName, Result2, 1, IniFileName)
+        Result = GetPrivateProfileInt(ModelSection, KeyName, 1, IniFileName)
         'Fill
         i = 1
         Do While i <= Result
             Label = "" 'Reinitialize the label to null so that there is no leftover
             'labels from the last loop.
-            Result2 = Str(i)
+            KeyName = Str(i)
             ' A missing key falls back to resource 14117. Empty labels are skipped, so a combo
             ' position can differ from its key number.
-            K = GetPrivateProfileInt(SubSection, Result2, 14117, IniFileName) 'get index of selected entry
+            K = GetPrivateProfileInt(SubSection, KeyName, 14117, IniFileName) 'get index of selected entry
             Label = myManager.GetString("str" & K) 'get actual paper size name
             'Make sure label is not empty before it is added
             If Label <> "" Then
@@ -834,28 +834,28 @@ MsgError:
 
         If cbxPaperSize.Items.Count > 0 Then
             'Select the current paper size from the ini file.
-            Result2 = "CurrentPaperSize"
+            KeyName = "CurrentPaperSize"
             ' CurrentPaperSize is used directly as a combo index, and index 0 is the not-specified
             ' entry. So 2 selects the second size read above. The value must be below the item
             ' count.
-            SelectedIndex = GetPrivateProfileInt(sFileName, Result2, 0, IniFileName)
+            SelectedIndex = GetPrivateProfileInt(ModelSection, KeyName, 0, IniFileName)
             cbxPaperSize.SelectedIndex = SelectedIndex
         End If
         'Add Paper output
         SubSection = New String(Chr(0), 256)
-        Result2 = "DESTRAYSTRINGS"
-        Result = GetPrivateProfileString(sFileName, Result2, "", SubSection, Len(SubSection), IniFileName) 'get gen section name
+        KeyName = "DESTRAYSTRINGS"
+        Result = GetPrivateProfileString(ModelSection, KeyName, "", SubSection, Len(SubSection), IniFileName) 'get gen section name
         'get total number
-        Result2 = "NUMTRAYS"
-        Result = GetPrivateProfileInt(SubSection, Result2, 1, IniFileName)
+        KeyName = "NUMTRAYS"
+        Result = GetPrivateProfileInt(SubSection, KeyName, 1, IniFileName)
 
         cbxOutput.Items.Clear()
         'load all of the entries of this tray
         i = 1
         Do While i <= Result
             Label = ""
-            Result2 = Str(i)
-            K = GetPrivateProfileInt(SubSection, Result2, 14117, IniFileName) 'get index of selected entry
+            KeyName = Str(i)
+            K = GetPrivateProfileInt(SubSection, KeyName, 14117, IniFileName) 'get index of selected entry
             Label = myManager.GetString("str" & K) 'get actual output tray name
             If Label <> "" Then
                 cbxOutput.Items.Add(Label)
