@@ -368,9 +368,9 @@ Partial Friend Class frmSubmit
 	
     Private Sub cbxPrinters_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cbxPrinters.SelectedIndexChanged
         Dim printerId As Short
-        Dim str As String
+        Dim DataName As String
 
-        Dim s As String
+        Dim PrinterName As String
         Dim nBytes As Short
 
         Dim DataFileName As String
@@ -384,13 +384,13 @@ Partial Friend Class frmSubmit
         If UseSystemSpooler Then
             If cbxPrinters.SelectedIndex > -1 Then
                 DisableTab(False)
-                s = System.Drawing.Printing.PrinterSettings.InstalledPrinters.Item(cbxPrinters.SelectedIndex)
+                PrinterName = System.Drawing.Printing.PrinterSettings.InstalledPrinters.Item(cbxPrinters.SelectedIndex)
                 ' GetDataFile fills this 255-character buffer, and its returned length nBytes
                 ' trims the model name taken from it.
                 DataFileName = New String(CChar(vbNullChar), 255)
-                nBytes = GetDataFile(s, DataFileName)
-                str = GetDataNameFromPath(DataFileName)
-                model = VB.Left(str, nBytes)
+                nBytes = GetDataFile(PrinterName, DataFileName)
+                DataName = GetDataNameFromPath(DataFileName)
+                model = VB.Left(DataName, nBytes)
                 AutoConfigure(model)
                 printerId = cbxPrinters.SelectedIndex
                 ' The chosen index is remembered under "Printer" in spooler mode and under

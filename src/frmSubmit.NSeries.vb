@@ -13,15 +13,11 @@ Partial Friend Class frmSubmit
 	''' </summary>
 	Private Sub Process_NSeries()
 		Dim DatNam As String
-        'UPGRADE_WARNING: Dim has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DDA1D92FDA3"'
-		Dim IniStr As String = New String(Chr(0), 255)
 		Dim FileExtension As String
 		' FileCounter is Short, so the submit loop can index at most 32767 files.
 		Dim FileCounter As Short
 		Dim InitLen As Integer
 		Dim PrinterIndex As Short
-        'UPGRADE_WARNING: Dim has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DDA1D92FDA3"'
-		Dim DataFileName As String = New String(Chr(0), 128)
 		Dim PrinterStr As String
 		Dim Initstr As String = New String(Chr(0), 255)
 		Dim OutputCommand As String
@@ -36,15 +32,8 @@ Partial Friend Class frmSubmit
         'UPGRADE_WARNING: Dim has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DDA1D92FDA3"'
 		Dim PaperString As String = New String(Chr(0), 255)
 		Dim rc As Boolean
-		Dim Allocated_String_Length As Integer
-		Dim TempStr As String = New String(Chr(0), 255)
-        'UPGRADE_WARNING: Dim has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DDA1D92FDA3"'
-		Dim FileNameStr As String = New String(Chr(0), 255)
 		Dim tmpstr As String = New String(Chr(0), 255)
 		Dim TempFileName As String = New String(Chr(0), 255)
-		
-		
-		Allocated_String_Length = 128
 		
 		FileCounter = 0
 		

@@ -76,7 +76,6 @@ Partial Friend Class frmSubmit
 		Dim DataFile As String
 		Dim sDataFile As String = New String(Chr(0), 255)
 		Dim ModelName As String
-		Dim String1 As String = New String(Chr(0), 100)
 		Dim ModelFamily As Short
         Dim iret As Integer
 		Dim FamilySection As String = New String(Chr(0), 100)
